@@ -73,7 +73,7 @@ Public Class Documents
         MyBase.New(TABLE, "ID", SQL_LOAD, SQL_LOAD_ALL, SQL_INSERT, SQL_UPDATE)
         Dim i As Short
         Dim validDocType As Boolean = False
-        For i = 0 To UBound(docTypes) - 1
+        For i = 0 To UBound(docTypes)
             If LCase(Type).Equals(LCase(docTypes(i))) Then
                 validDocType = True
                 Exit For
@@ -271,7 +271,7 @@ Public Class Documents
         ' Update or insert this document to the database
         Dim args As String()
         If ID > 0 Then
-            args = New String() {CStr(ID), type, name, description, CStr(length), extension}
+            args = New String() {type, name, description, CStr(length), extension, CStr(ID)}
             If updateRecord(CStr(ID), args) Then
                 Return True
             Else
@@ -443,7 +443,7 @@ Public Class Documents
         Dim prt As String
         ' The image file is datPath\name.extension. It is stretched to the full page bounds
         ' with no regard to its aspect ratio.
-        im = Image.FromFile(datPath + "\" + name + "." + extension)
+        im = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(datPath + "\" + name + "." + extension)))
         bnds = im.GetBounds(GraphicsUnit.Document)
         bnds.Width = e.PageBounds.Width
         bnds.Height = e.PageBounds.Height
@@ -538,7 +538,7 @@ Public Class Documents
 
 
                 Try
-                    Dim tr As IO.TextReader = New IO.StreamReader(datPath + Mid(f, sp + 1) + ".rtf")
+                    Dim tr As IO.TextReader = New IO.StreamReader(datPath + "\" + Mid(f, sp + 1) + ".rtf")
                     strDat = tr.ReadToEnd()
                     Contents.DeleteField()
                 Catch ex As Exception
@@ -583,7 +583,7 @@ Public Class Documents
                                 ' type sends its values to the empty Case Else, and the field
                                 ' prints blank.
                                 Select Case fval.GetType().ToString
-                                    Case "LeaseLetters.clsRenter"  ' Process a renter
+                                    Case "LeaseMaker.clsRenter"  ' Process a renter
                                         rnt = CType(fval, clsRenter)
 
                                         ' The renter comes out as RTF paragraphs: the name,
@@ -684,7 +684,7 @@ Public Class Documents
                             fval = printClass.getField(f, rIdx)
                             If Not (IsNothing(fval)) Then ' See if this is a known field
                                 Select Case fval.GetType().ToString
-                                    Case "LeaseLetters.clsRenter"  ' Process a renter
+                                    Case "LeaseMaker.clsRenter"  ' Process a renter
                                         rnt = CType(fval, clsRenter)
 
                                         strDat = rnt.getName() + "\par "

@@ -56,7 +56,13 @@ Module Main
         appath &= "\"
       End If
       Try
-        datPath = appath & "Documents"
+        ' A data location set from the menu (frmMain) is kept in the registry.
+        regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options")
+        If Not IsNothing(regKey) AndAlso CStr(regKey.GetValue("DataLocation", "")) <> "" Then
+          datPath = regKey.GetValue("DataLocation")
+        Else
+          datPath = appath & "Documents"
+        End If
 
       Catch ex As Exception
         MsgBox(ex.Message)
@@ -183,7 +189,7 @@ Module Main
     End If
 
     Try
-      s = New FileStream(datPath & filename & ".fmt", FileMode.Open)
+      s = New FileStream(datPath & "\" & filename & ".fmt", FileMode.Open)
       Dim formatter As New BinaryFormatter()
       st = New strPageSetup
       st = formatter.Deserialize(s)
@@ -212,7 +218,7 @@ Module Main
       filename = Mid(filename, 1, l - 1)
     End If
     Dim s2 As FileStream = Nothing
-    s2 = File.OpenWrite(datPath & filename & ".fmt")
+    s2 = File.OpenWrite(datPath & "\" & filename & ".fmt")
     Dim formatter2 As New BinaryFormatter()
     formatter2.Serialize(s2, s)
     s2.Close()

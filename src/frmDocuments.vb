@@ -249,7 +249,7 @@ Public Class frmDocuments
                 If LCase(extent) = "rtf" Or extent.Trim = "" Then
                     Dim i As New System.Windows.Forms.RichTextBox
                     i.LoadFile(f)
-                    i.SaveFile(datPath & newDocName & ".rtf")
+                    i.SaveFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & ".rtf")
                     i = Nothing
                 Else
                     My.Computer.FileSystem.CopyFile(f, datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & "." & extent)
@@ -357,7 +357,7 @@ Public Class frmDocuments
             Try
                 ' The file path is built the same way as for copy and delete. Neither grid is
                 ' reloaded after converting.
-                convertText.a(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.ToString.Trim = "", ".rtf", "." & tempDoc.getExtension))
+                convertText.convertFields(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.ToString.Trim = "", ".rtf", "." & tempDoc.getExtension))
             Catch ex As Exception
                 MsgBox("File not converted: " & ex.Message)
             End Try

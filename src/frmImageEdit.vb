@@ -53,11 +53,11 @@ Public Class frmImageEdit
 
         ' load document and resize to standard size
         Try
-            Dim img As Image = Image.FromFile(Main.datPath & "\" & curFilename & "." & doc.getExtension)
+            Dim img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Main.datPath & "\" & curFilename & "." & doc.getExtension)))
         Catch ex As Exception
             MsgBox("Error retrieving image file: " & ex.Message)
         End Try
-        Dim img0 As New Bitmap(Main.datPath & "\" & curFilename & "." & doc.getExtension)
+        Dim img0 As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Main.datPath & "\" & curFilename & "." & doc.getExtension)))
         ' Every scan is redrawn onto the same 850x1100 page, so w/h is the same ratio for all
         ' documents.
         Dim imgSave As New Bitmap(850, 1100)

@@ -367,7 +367,7 @@ Public Class frmMain
             Case DialogResult.OK
                 Dim datNew As String = dlgDataLocation.SelectedPath
                 If Not Trim(datNew) = "" Then
-                    If Not System.IO.File.Exists(datNew & "\" & "InsertFields" & ".dat") And Not System.IO.File.Exists(datNew & "\" & "LeaseMaker" & ".mdb") Then
+                    If Not System.IO.File.Exists(datNew & "\" & "InsertFields" & ".dat") And Not System.IO.File.Exists(datNew & "\" & "LeaseLetters" & ".mdb") Then
                         MsgBox("One or more required files not found at new location. Using original data location.")
                         Exit Sub
                     End If
@@ -431,6 +431,10 @@ Public Class frmMain
             Case DialogResult.Retry
             Case DialogResult.Yes
         End Select
+    End Sub
+
+    Private Sub itmHelpAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles itmHelpAbout.Click
+        MsgBox("Lease Maker" & vbCrLf & "Version " & Version, MsgBoxStyle.Information, "About Lease Letters")
     End Sub
 
     Private Sub itmHelpTopics_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles itmHelpTopics.Click

@@ -172,7 +172,7 @@ Public Class frmTenant
             Exit Sub
         End If
         Try
-            ReDim renter(tabCnt)
+            ReDim renter(tabCnt - 1)
             Dim tb As TabPage, dt(), txt As String
             For i = 0 To tabCnt - 1
                 ' Slot order is fixed and clsRenter reads it by position: 0 name, 1 SS, 2
