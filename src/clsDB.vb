@@ -6,7 +6,7 @@ Imports System.Text.RegularExpressions
 ''' hands in: every ? takes the next value in order, and '?' marks a text value.
 ''' </summary>
 Public Class clsDB
-    Protected table As String
+    Protected tableName As String
     Protected keyColumn As String
     Protected sqlLoad As String
     Protected sqlLoadAll As String
@@ -15,7 +15,7 @@ Public Class clsDB
     Protected created As Boolean
 
     Public Sub New(ByVal table As String, ByVal keyColumn As String, ByVal sqlLoad As String, ByVal sqlLoadAll As String, ByVal sqlInsert As String, ByVal sqlUpdate As String)
-        Me.table = table
+        Me.tableName = table
         Me.keyColumn = keyColumn
         Me.sqlLoad = sqlLoad
         Me.sqlLoadAll = sqlLoadAll
@@ -74,7 +74,7 @@ Public Class clsDB
 
     Public Function delete(ByVal key As String) As Boolean
         Try
-            Return command("DELETE FROM " & table & " WHERE [" & keyColumn & "] = ?;", New String() {key}).ExecuteNonQuery() > 0
+            Return command("DELETE FROM " & tableName & " WHERE [" & keyColumn & "] = ?;", New String() {key}).ExecuteNonQuery() > 0
         Catch ex As Exception
             Return False
         End Try

@@ -1,0 +1,168 @@
+Imports System.IO
+Imports System.Reflection
+Imports Microsoft.Win32
+
+''' <summary>
+''' Each test starts with a new data folder (an empty database and InsertFields.dat), named by the
+''' DataLocation registry value as the program keeps it, and answers the dialogs the program opens.
+''' </summary>
+Public MustInherit Class ProgramTest
+    Protected Data As String
+    Private oldLocation As Object
+    Protected Shared ReadOnly Here As String = AppDomain.CurrentDomain.BaseDirectory
+
+    <SetUp>
+    Public Sub MakeDataFolder()
+        Data = Path.Combine(Path.GetTempPath(), "lm-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Data)
+        File.Copy(Path.Combine(Here, "Documents", "InsertFields.dat"), Path.Combine(Data, "InsertFields.dat"))
+        Dim info As New ProcessStartInfo("sqlite3", """" & Path.Combine(Data, "LeaseLetters.mdb") & """")
+        info.UseShellExecute = False
+        info.RedirectStandardInput = True
+        Using p As Process = Process.Start(info)
+            p.StandardInput.Write(File.ReadAllText(Path.Combine(Here, "LeaseLetters.sql")))
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
+        Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options")
+        oldLocation = key.GetValue("DataLocation")
+        key.SetValue("DataLocation", Data)
+        Dialogs.Start()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseProgram()
+        Dialogs.Stop()
+        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
+            f.Dispose()
+        Next
+        Try
+            Main.CN.Close()
+        Catch
+        End Try
+        Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options")
+        If oldLocation Is Nothing Then key.DeleteValue("DataLocation", False) Else key.SetValue("DataLocation", oldLocation)
+        Directory.Delete(Data, True)
+        Assert.That(Dialogs.Unexpected, [Is].Empty, "dialogs that no test answered")
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program as LeaseMaker.exe does: its main window, shown and activated.
+    ''' </summary>
+    Protected Function Start() As frmMain
+        Dim f As frmMain = LeaseMaker.My.MyProject.Forms.frmMain
+        f.Show()
+        Activate(f)
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' Raises a form's Activated event, as the window manager does when the form comes to the top.
+    ''' </summary>
+    Protected Shared Sub Activate(ByVal f As Form)
+        Application.DoEvents()
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
+    End Sub
+
+    Protected Shared Sub Choose(ByVal list As ListBox, ByVal text As String)
+        For i As Integer = 0 To list.Items.Count - 1
+            If list.GetItemText(list.Items(i)) = text Then
+                list.SelectedIndex = i
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {EventArgs.Empty})
+                Return
+            End If
+        Next
+        Assert.Fail(text & " is not in " & list.Name)
+    End Sub
+
+    Protected Shared Function Texts(ByVal list As ListBox) As String()
+        Return list.Items.Cast(Of Object).Select(Function(o) list.GetItemText(o)).ToArray()
+    End Function
+
+    Protected Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
+        Return CType(parent.Controls.Find(name, True).First(), T)
+    End Function
+End Class
+
+''' <summary>
+''' Answers the program's modal dialogs in the order they open: each answer is handed the topmost
+''' modal form. A dialog that no answer waits for is closed after a few seconds and noted.
+''' </summary>
+Public Class Dialogs
+    Private Shared WithEvents timer As New Timer With {.Interval = 50}
+    Private Shared answers As New Queue(Of Action(Of Form))
+    Private Shared idle As Integer
+    Private Shared pending As Boolean
+    Public Shared Messages As New List(Of String)
+    Public Shared Unexpected As New List(Of String)
+
+    Public Shared Sub Start()
+        answers.Clear()
+        pending = False
+        Messages.Clear()
+        Unexpected.Clear()
+        timer.Start()
+    End Sub
+
+    Public Shared Sub [Stop]()
+        timer.Stop()
+    End Sub
+
+    Public Shared Sub [Next](ByVal answer As Action(Of Form))
+        answers.Enqueue(answer)
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the button of that caption in the next dialog (a message box's text is kept in
+    ''' Messages).
+    ''' </summary>
+    Public Shared Sub Answer(ByVal caption As String)
+        [Next](Sub(f) Click(f, caption))
+    End Sub
+
+    Public Shared Sub Click(ByVal parent As Control, ByVal caption As String)
+        Dim b As Button = findButton(parent, caption)
+        If b Is Nothing Then Throw New ArgumentException("No button " & caption & " in " & parent.Text)
+        b.PerformClick()
+    End Sub
+
+    Private Shared Function findButton(ByVal parent As Control, ByVal caption As String) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = caption Then Return c
+            Dim inner As Button = findButton(c, caption)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Sub tick(ByVal sender As Object, ByVal e As EventArgs) Handles timer.Tick
+        Dim top As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.Visible AndAlso f.Modal Then top = f
+        Next
+        If top Is Nothing Then
+            idle = 0
+            Return
+        End If
+        Dim text As FieldInfo = top.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If answers.Count = 0 Then
+            idle += 1
+            If idle > 100 Then
+                idle = 0
+                Unexpected.Add(top.Text & ": " & If(text Is Nothing, "", text.GetValue(top)))
+                top.Close()
+            End If
+            Return
+        End If
+        If pending Then Return
+        idle = 0
+        If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(top)))
+        ' Posted rather than run here, so that ticks go on while the answer opens dialogs of its own.
+        Dim answer As Action(Of Form) = answers.Dequeue()
+        pending = True
+        top.BeginInvoke(Sub()
+                            pending = False
+                            answer(top)
+                        End Sub)
+    End Sub
+End Class
