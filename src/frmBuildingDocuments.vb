@@ -64,6 +64,8 @@ escape:
                 'See to refresh the datasource
                 Me.lstAvailable.DataSource = Nothing
                 Me.lstAvailable.Items.Clear()
+                ' Mono binds a list again at the position it had before; Refresh brings that within the list.
+                CType(BindingContext(leaseItems), CurrencyManager).Refresh()
                 Me.lstAvailable.DataSource = leaseItems
                 Me.lstAvailable.DisplayMember = "LongName"
                 Me.lstAvailable.ValueMember = "ShortName"
@@ -102,6 +104,7 @@ escape:
 
         Me.lstAvailable.DataSource = Nothing
         Me.lstAvailable.Items.Clear()
+        CType(BindingContext(leaseItems), CurrencyManager).Refresh()
         Me.lstAvailable.DataSource = leaseItems
         Me.lstAvailable.DisplayMember = "LongName"
         Me.lstAvailable.ValueMember = "ShortName"
@@ -122,6 +125,7 @@ escape:
 
         Me.lstSelected.DataSource = Nothing
         Me.lstSelected.Items.Clear()
+        CType(BindingContext(selectedItems), CurrencyManager).Refresh()
         Me.lstSelected.DataSource = selectedItems
         Me.lstSelected.DisplayMember = "LongName"
         Me.lstSelected.ValueMember = "ShortName"
@@ -138,6 +142,7 @@ escape:
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         save()
+        Me.Close()
         Me.Dispose()
 
     End Sub
@@ -188,6 +193,7 @@ escape:
             End Select
         End If
 
+        Me.Close()
         Me.Dispose()
     End Sub
 

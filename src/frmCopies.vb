@@ -127,8 +127,8 @@ Public Class frmCopies
             dirty = False
         End If
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -147,8 +147,8 @@ Public Class frmCopies
         leaseMstr = Nothing
         leaseDocs = Nothing
 
-        Me.Dispose()
         Me.Close()
+        Me.Dispose()
     End Sub
 
 End Class

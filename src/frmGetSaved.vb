@@ -69,8 +69,8 @@ Public Class frmGetSaved
 
         frmTenant.getSaved = False
         frmTenant.Dispose()
-        MyBase.Dispose()
         MyBase.Close()
+        MyBase.Dispose()
 
     End Sub
 
@@ -110,6 +110,7 @@ Public Class frmGetSaved
         ' Blocks until frmMain closes; only then is this form disposed.
         f.ShowDialog()
 
+        MyBase.Close()
         MyBase.Dispose()
 
     End Sub

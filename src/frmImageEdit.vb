@@ -400,6 +400,7 @@ Public Class frmImageEdit
             sw.WriteLine(fld.name & "," & fld.X & "," & fld.Y)
         Next
         sw.Close()
+        Me.Close()
         Me.Dispose()
     End Sub
 
@@ -451,6 +452,7 @@ Public Class frmImageEdit
             End Select
         End If
 
+        Me.Close()
         Me.Dispose()
     End Sub
 

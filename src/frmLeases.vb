@@ -113,6 +113,8 @@ Public Class frmLeases
                         ' ArrayList, since an ArrayList raises no change events.
                         lstAvailable.DataSource = Nothing
                         lstAvailable.Items.Clear()
+                        ' Mono binds a list again at the position it had before; Refresh brings that within the list.
+                        CType(BindingContext(leaseItems), CurrencyManager).Refresh()
                         lstAvailable.DataSource = leaseItems
                         lstAvailable.DisplayMember = "LongName"
                         lstAvailable.ValueMember = "ShortName"
@@ -150,6 +152,7 @@ Public Class frmLeases
 
         lstAvailable.DataSource = Nothing
         lstAvailable.Items.Clear()
+        CType(BindingContext(leaseItems), CurrencyManager).Refresh()
         lstAvailable.DataSource = leaseItems
         lstAvailable.DisplayMember = "LongName"
         lstAvailable.ValueMember = "ShortName"
@@ -172,6 +175,7 @@ Public Class frmLeases
         End If
         lstSelected.DataSource = Nothing
         lstSelected.Items.Clear()
+        CType(BindingContext(selectedItems), CurrencyManager).Refresh()
         lstSelected.DataSource = selectedItems
         lstSelected.DisplayMember = "LongName"
         lstSelected.ValueMember = "ShortName"
@@ -186,6 +190,7 @@ Public Class frmLeases
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         save()
         ' The form is disposed after save returns. A failed save shows its own message first.
+        Close()
         Dispose()
     End Sub
     Private Sub save()
@@ -251,6 +256,7 @@ Public Class frmLeases
                     Exit Sub
             End Select
         End If
+        Close()
         Dispose()
     End Sub
 

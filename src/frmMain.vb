@@ -57,6 +57,8 @@ Public Class frmMain
                 ' back into a number with Val or an Integer conversion, so the space does no harm.
                 bldItems.Add(New clsLeaseItem(b(i).getName, Str(b(i).getID)))
             Next
+            ' Mono binds a list again at the position it had before; Refresh brings that within the list.
+            CType(BindingContext(bldItems), CurrencyManager).Refresh()
             lstBuildings.DataSource = bldItems
             lstBuildings.DisplayMember = "LongName"
             lstBuildings.ValueMember = "ShortName"
@@ -69,6 +71,7 @@ Public Class frmMain
             For i = CShort(0) To CShort(docs.Length - 1)
                 templateItems.Add(New clsLeaseItem(docs(i).getName, docs(i).getId))
             Next
+            CType(BindingContext(templateItems), CurrencyManager).Refresh()
             lstLeases.DataSource = templateItems
             lstLeases.DisplayMember = "LongName"
             lstLeases.ValueMember = "ShortName"
@@ -81,6 +84,7 @@ Public Class frmMain
             For i = CShort(0) To CShort(docs.Length - 1)
                 riderItems.Add(New clsLeaseItem(docs(i).getName, docs(i).getId))
             Next
+            CType(BindingContext(riderItems), CurrencyManager).Refresh()
             lstRiders.DataSource = riderItems
             lstRiders.DisplayMember = "LongName"
             lstRiders.ValueMember = "ShortName"
@@ -216,6 +220,7 @@ Public Class frmMain
 
                 Next
                 Try
+                    CType(BindingContext(bldDocs), CurrencyManager).Refresh()
                     lstBuildingDocuments.DataSource = bldDocs
                     lstBuildingDocuments.DisplayMember = "LongName"
                     lstBuildingDocuments.ValueMember = "ShortName"
@@ -329,6 +334,7 @@ Public Class frmMain
         ' renter. The print globals set above are the result, so the form just closes instead of
         ' opening frmTenant again.
         If cmdPrint.Text = "CONTINUE" Then
+            Me.Close()
             Me.Dispose()
         Else
             frmTenant.ShowDialog()

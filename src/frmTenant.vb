@@ -102,6 +102,7 @@ Public Class frmTenant
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
+        Me.Close()
         Me.Dispose()
     End Sub
 

@@ -42,6 +42,5 @@ CREATE TABLE tblLeases (
 CREATE TABLE tblBuildingLeases (
   ID INTEGER PRIMARY KEY AUTOINCREMENT,
   [Building ID] INTEGER NOT NULL,
-  [Lease ID] INTEGER NOT NULL,
-  UNIQUE ([Building ID], [Lease ID])
+  [Lease ID] INTEGER NOT NULL
 );

@@ -162,7 +162,13 @@ Public Class Dialogs
         pending = True
         top.BeginInvoke(Sub()
                             pending = False
-                            answer(top)
+                            Try
+                                answer(top)
+                            Catch ex As Exception
+                                ' A failed answer is noted and its dialog closed, so the test goes on to fail.
+                                Unexpected.Add(top.Text & ": " & ex.ToString())
+                                top.Close()
+                            End Try
                         End Sub)
     End Sub
 End Class
