@@ -131,6 +131,8 @@ Public Class frmMain
         End Try
         Me.Text = Me.Text & " [V " & Version & "]"
         Dim r As Rectangle = getForm(Me)
+        ' Mono centres a CenterScreen form after Load, over the place set here.
+        Me.StartPosition = FormStartPosition.Manual
         Me.Location = New Point(r.Left, r.Top)
         Me.Size = New Size(r.Width, r.Height)
         printLeaseId = -1

@@ -43,7 +43,7 @@ Public MustInherit Class ProgramTest
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options")
         If oldLocation Is Nothing Then key.DeleteValue("DataLocation", False) Else key.SetValue("DataLocation", oldLocation)
         Directory.Delete(Data, True)
-        Assert.That(Dialogs.Unexpected, [Is].Empty, "dialogs that no test answered")
+        Assert.That(Dialogs.Unexpected, [Is].Empty, "dialogs that no test answered, or answers that failed")
     End Sub
 
     ''' <summary>
@@ -77,6 +77,15 @@ Public MustInherit Class ProgramTest
 
     Protected Shared Function Texts(ByVal list As ListBox) As String()
         Return list.Items.Cast(Of Object).Select(Function(o) list.GetItemText(o)).ToArray()
+    End Function
+
+    Protected Shared Function All(Of T As Control)(ByVal parent As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is T Then found.Add(c)
+            found.AddRange(All(Of T)(c))
+        Next
+        Return found
     End Function
 
     Protected Shared Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
