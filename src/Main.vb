@@ -191,6 +191,7 @@ Module Main
     Try
       s = New FileStream(datPath & "\" & filename & ".fmt", FileMode.Open)
       Dim formatter As New BinaryFormatter()
+      formatter.SurrogateSelector = PrinterSettingsSurrogate.Selector
       st = New strPageSetup
       st = formatter.Deserialize(s)
     Catch ex As Exception
@@ -220,6 +221,7 @@ Module Main
     Dim s2 As FileStream = Nothing
     s2 = File.OpenWrite(datPath & "\" & filename & ".fmt")
     Dim formatter2 As New BinaryFormatter()
+    formatter2.SurrogateSelector = PrinterSettingsSurrogate.Selector
     formatter2.Serialize(s2, s)
     s2.Close()
   End Sub

@@ -75,6 +75,7 @@ Public Class frmEdit
         find.setPosition(IIf(find.getOptReverse, p + 1, p + find.getFindString.Length + 1))
         find.setOptFindNext(True)
         rtbText.Focus()
+        rtbText.Select(p, find.getFindString.Length)
     End Sub
 
     Private Sub cmdPageSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPageSetup.Click

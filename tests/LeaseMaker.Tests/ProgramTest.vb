@@ -176,6 +176,7 @@ Public Class Dialogs
                             Catch ex As Exception
                                 ' A failed answer is noted and its dialog closed, so the test goes on to fail.
                                 Unexpected.Add(top.Text & ": " & ex.ToString())
+                                IO.File.AppendAllText("/tmp/dbg.log", ex.ToString() & vbLf)
                                 top.Close()
                             End Try
                         End Sub)

@@ -1,0 +1,86 @@
+Imports System.IO
+Imports System.Reflection
+
+<TestFixture>
+Public Class EditTests
+    Inherits ProgramTest
+
+    ' Opens the document's pages from Manage Documents > EDIT PAGES and hands frmEdit to work.
+    Private Sub editPages(ByVal name As String, ByVal work As Action(Of frmEdit))
+        Dialogs.Next(Sub(f)
+                         Dim docs As frmDocuments = f
+                         Activate(docs)
+                         docs.grdDocuments.ClearSelection()
+                         docs.grdDocuments.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = name).Selected = True
+                         Dialogs.Next(Sub(e) work(e))
+                         docs.btnDocumentEditText.PerformClick()
+                         docs.btnClose.PerformClick()
+                     End Sub)
+        LeaseMaker.My.MyProject.Forms.frmMain.itmDocuments.PerformClick()
+    End Sub
+
+    Private Shared Sub insertField(ByVal e As frmEdit, ByVal name As String)
+        e.cmbFields.SelectedIndex = e.cmbFields.FindStringExact(name)
+        e.cmdInsert.PerformClick()
+    End Sub
+
+    Private Shared Function dialogField(Of T)(ByVal dialog As Object, ByVal name As String) As T
+        Return CType(dialog.GetType().GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog), T)
+    End Function
+
+    <Test>
+    Public Sub EditPagesKeepsTextFieldsAndPageSettings()
+        Start()
+        Call New Documents("T", "Lease", "", "").save()
+        editPages("Lease", Sub(e)
+                               Assert.That(e.Text, [Is].EqualTo("Editing Document: Lease"))
+                               Assert.That(e.rtbText.Text, [Is].Empty)
+                               e.rtbText.SelectedText = "Lease for "
+                               Dialogs.Next(Sub(r)
+                                                CType(r, frmRenterInfo).RenterNumber.Value = 2
+                                                Dialogs.Click(r, "OK")
+                                            End Sub)
+                               insertField(e, "Renter Name")
+                               e.rtbText.SelectedText = " of apartment "
+                               insertField(e, "Apartment")
+                               Dialogs.Next(Sub(r) Dialogs.Click(r, "Cancel"))
+                               insertField(e, "Renter (name and address)")
+                               e.rtbText.SelectedText = ". The apartment is bright."
+                               Assert.That(e.rtbText.Text, [Is].EqualTo("Lease for ^renterName:2> of apartment ^apartment>. The apartment is bright."))
+
+                               e.txtFind.Text = "apartment"
+                               e.cmdFind.PerformClick()
+                               Assert.That({e.rtbText.SelectionStart, e.rtbText.SelectionLength}, [Is].EqualTo({28, 9}))
+                               e.cmdFindNext.PerformClick()
+                               Assert.That(e.rtbText.SelectionStart, [Is].EqualTo(39))
+                               e.txtFind.Text = "Apartment"
+                               e.chkCase.Checked = True
+                               Dialogs.Answer("OK")
+                               e.cmdFind.PerformClick()
+
+                               Dialogs.Next(Sub(p)
+                                                ' Half an inch, in the dialog's inches or millimetres (where 1 inch shows as 25).
+                                                Dim left As TextBox = dialogField(Of TextBox)(e.dlgPageSetup, "textbox_left")
+                                                left.Text = IIf(left.Text = "1", "0.5", "12.7")
+                                                dialogField(Of RadioButton)(e.dlgPageSetup, "radio_landscape").Checked = True
+                                                Dialogs.Click(p, "OK")
+                                            End Sub)
+                               e.cmdPageSetup.PerformClick()
+                               e.cmdSave.PerformClick()
+                               e.cmdClose.PerformClick()
+                           End Sub)
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"""Apartment"" not found"}))
+        Dim settings As strPageSetup = getPageSettings("Lease")
+        Assert.That({settings.pag.Margins.Left, settings.pag.Landscape}, [Is].EqualTo({50, True}))
+
+        editPages("Lease", Sub(e)
+                               StringAssert.StartsWith("Lease for ^renterName:2> of apartment ^apartment>. The apartment is bright.", e.rtbText.Text)
+                               e.rtbText.SelectedText = "Signed. "
+                               Dialogs.Answer("Yes")
+                               e.cmdClose.PerformClick()
+                           End Sub)
+        Dim text As New RichTextBox
+        text.LoadFile(Path.Combine(Data, "Lease.rtf"))
+        StringAssert.StartsWith("Signed. Lease for", text.Text)
+    End Sub
+End Class
