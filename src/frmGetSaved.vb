@@ -68,6 +68,7 @@ Public Class frmGetSaved
         printClass = Nothing
 
         frmTenant.getSaved = False
+        frmTenant.Close()
         frmTenant.Dispose()
         MyBase.Close()
         MyBase.Dispose()
@@ -92,7 +93,7 @@ Public Class frmGetSaved
 
         Dim f As New frmMain
         Dim c As Control
-        Dim cc As Form.ControlCollection
+        Dim cc As Control.ControlCollection
 
         f.mnuMain.Visible = False
         f.mnuMain.Visible = False

@@ -107,6 +107,10 @@ Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         saveForm(Me)
+        ' A selector window shares the main window's connection, which stays open for it.
+        If cmdPrint.Text = "CONTINUE" Then
+            Exit Sub
+        End If
         Try
             CN.Close()
         Catch
@@ -349,6 +353,7 @@ Public Class frmMain
         If cmdPrint.Text = "CONTINUE" Then
             printClass = Nothing
             frmTenant.getSaved = False
+            frmTenant.Close()
             frmTenant.Dispose()
         End If
         Me.Close()
@@ -456,6 +461,8 @@ Public Class frmMain
             frmTenant.ShowDialog()
         Catch
         End Try
+        ' Mono leaves this window disabled when the renter window closes while it loads.
+        Me.Enabled = True
     End Sub
 
     Private Sub cmdClearStandard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearStandard.Click

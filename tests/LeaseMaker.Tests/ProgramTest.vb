@@ -36,6 +36,11 @@ Public MustInherit Class ProgramTest
         For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form))
             f.Dispose()
         Next
+        ' The default form instances start afresh in the next test, as in a new run of the program.
+        Dim forms As Object = LeaseMaker.My.MyProject.Forms
+        For Each p As PropertyInfo In forms.GetType().GetProperties().Where(Function(x) x.PropertyType.IsSubclassOf(GetType(Form)))
+            p.SetValue(forms, Nothing, Nothing)
+        Next
         Try
             Main.CN.Close()
         Catch
@@ -176,7 +181,6 @@ Public Class Dialogs
                             Catch ex As Exception
                                 ' A failed answer is noted and its dialog closed, so the test goes on to fail.
                                 Unexpected.Add(top.Text & ": " & ex.ToString())
-                                IO.File.AppendAllText("/tmp/dbg.log", ex.ToString() & vbLf)
                                 top.Close()
                             End Try
                         End Sub)
