@@ -11,23 +11,6 @@ Public Class DocumentTests
         Return d
     End Function
 
-    ' Opens Files > Manage Documents and hands the window to work, then closes it.
-    Private Sub manageDocuments(ByVal work As Action(Of frmDocuments))
-        Dim main As frmMain = Start()
-        Dialogs.Next(Sub(f)
-                         Dim docs As frmDocuments = f
-                         Activate(docs)
-                         work(docs)
-                         docs.btnClose.PerformClick()
-                     End Sub)
-        main.itmDocuments.PerformClick()
-    End Sub
-
-    Private Shared Sub chooseRow(ByVal grid As DataGridView, ByVal column As Integer, ByVal text As String)
-        grid.ClearSelection()
-        grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value) = text).Selected = True
-    End Sub
-
     Private Shared Function names(ByVal grid As DataGridView, ByVal column As Integer) As String()
         Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
     End Function
@@ -48,7 +31,7 @@ Public Class DocumentTests
         document("T", "Lease")
         document("R", "Pets")
         document("T", "Scan", "png")
-        manageDocuments(Sub(docs)
+        ManageDocuments(Sub(docs)
                             Assert.That(names(docs.grdMaster, 1), [Is].EqualTo({"Two Year"}))
                             Assert.That(names(docs.grdDocuments, 2), [Is].EqualTo({"Lease", "Pets", "Scan"}))
                             Assert.That(names(docs.grdDocuments, 1), [Is].EqualTo({"T", "R", "T"}))
@@ -59,7 +42,8 @@ Public Class DocumentTests
 
     <Test>
     Public Sub AddDocumentOfEachTypeAndRefuseAnEmptyName()
-        manageDocuments(Sub(docs)
+        Start()
+        ManageDocuments(Sub(docs)
                             For i As Integer = 0 To 2
                                 editDocument(i, "Doc " & i)
                                 docs.btnDocumentAdd.PerformClick()
@@ -79,8 +63,8 @@ Public Class DocumentTests
     Public Sub EditDocument()
         Start()
         Dim pets As Documents = document("R", "Pets")
-        manageDocuments(Sub(docs)
-                            chooseRow(docs.grdDocuments, 2, "Pets")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Pets")
                             Dialogs.Next(Sub(f)
                                              Dim d As frmEditDocument = f
                                              Assert.That({d.txtID.Text, d.cmbType.Text, d.txtName.Text}, [Is].EqualTo({CStr(pets.getId), "Rider", "Pets"}))
@@ -99,11 +83,11 @@ Public Class DocumentTests
         Start()
         document("T", "Lease")
         File.WriteAllText(Path.Combine(Data, "Lease.fmt"), "settings")
-        manageDocuments(Sub(docs)
-                            chooseRow(docs.grdDocuments, 2, "Lease")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
                             Dialogs.Answer("CANCEL")
                             docs.cmdCopy.PerformClick()
-                            chooseRow(docs.grdDocuments, 2, "Lease")
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
                             Dialogs.Next(Sub(f)
                                              Dim d As frmEditDocument = f
                                              Assert.That({d.txtName.Text, d.cmbType.Text}, [Is].EqualTo({"Lease", "Template (Leases)"}))
@@ -126,7 +110,8 @@ Public Class DocumentTests
         Using b As New Bitmap(85, 110)
             b.Save(Path.Combine(source, "scan.png"), Imaging.ImageFormat.Png)
         End Using
-        manageDocuments(Sub(docs)
+        Start()
+        ManageDocuments(Sub(docs)
                             For Each f As String In {"lease.rtf:Imported", "scan.png:Scanned"}
                                 Dim file As String = Path.Combine(source, f.Split(":"c)(0))
                                 Dialogs.Next(Sub(dlg)
@@ -150,11 +135,11 @@ Public Class DocumentTests
         Start()
         document("T", "Lease")
         document("R", "Pets")
-        manageDocuments(Sub(docs)
-                            chooseRow(docs.grdDocuments, 2, "Lease")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
                             Dialogs.Answer("No")
                             docs.btnDocumentDelete.PerformClick()
-                            chooseRow(docs.grdDocuments, 2, "Pets")
+                            ChooseRow(docs.grdDocuments, 2, "Pets")
                             Dialogs.Answer("Yes")
                             docs.btnDocumentDelete.PerformClick()
                             Assert.That(docs.grdDocuments.Rows.Count, [Is].EqualTo(0))
@@ -168,8 +153,8 @@ Public Class DocumentTests
     Public Sub ConvertMarkersIntoMergeFields()
         Start()
         document("T", "Lease")
-        manageDocuments(Sub(docs)
-                            chooseRow(docs.grdDocuments, 2, "Lease")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
                             Dialogs.Answer("Yes")
                             docs.cmdConvert.PerformClick()
                         End Sub)
@@ -183,7 +168,7 @@ Public Class DocumentTests
         For Each rider As String In {"Pets", "Parking", "Storage"}
             document("R", rider)
         Next
-        manageDocuments(Sub(docs)
+        ManageDocuments(Sub(docs)
                             Dialogs.Next(Sub(f)
                                              Dim l As frmLeases = f
                                              l.txtName.Text = "Two Year"
@@ -215,15 +200,15 @@ Public Class DocumentTests
                                              l.txtDescription.Text = "edited"
                                              l.btnSave.PerformClick()
                                          End Sub)
-                            chooseRow(docs.grdMaster, 1, "Two Year")
+                            ChooseRow(docs.grdMaster, 1, "Two Year")
                             docs.btnLeaseEdit.PerformClick()
                         End Sub)
         Dim master As LeaseMaster = LeaseMaster.loadByName("Two Year")
         Assert.That({master.getDescription, Documents.load(CStr(master.getTemplateId)).getName}, [Is].EqualTo({"edited", "Lease"}))
         Assert.That(Leases.load(CStr(master.getId)).Select(Function(l) Documents.load(l.getDocumentId).getName), [Is].EqualTo({"Pets", "Storage"}))
 
-        manageDocuments(Sub(docs)
-                            chooseRow(docs.grdMaster, 1, "Two Year")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdMaster, 1, "Two Year")
                             Dialogs.Answer("Yes")
                             docs.btnLeaseDelete.PerformClick()
                         End Sub)
@@ -239,7 +224,7 @@ Public Class DocumentTests
         Dim master As New LeaseMaster("Two Year", "", lease.getId, 1)
         master.save()
         Call New Leases(master.getId, 0, pets.getId).insert()
-        manageDocuments(Sub(docs)
+        ManageDocuments(Sub(docs)
                             Dialogs.Next(Sub(f) Dialogs.Click(f, "SET Number of Copies"))
                             Dialogs.Next(Sub(f)
                                              Dim c As frmCopies = f
@@ -254,7 +239,7 @@ Public Class DocumentTests
                             Dialogs.Answer("OK")
                             Dialogs.Answer("OK")
                             Dialogs.Answer("CLOSE")
-                            chooseRow(docs.grdMaster, 1, "Two Year")
+                            ChooseRow(docs.grdMaster, 1, "Two Year")
                             docs.btnLeaseEdit.PerformClick()
                         End Sub)
         Assert.That(Dialogs.Messages, [Is].EqualTo({"Only numbers in the range of 0 to 9 are permitted.", "Only numbers in the range of 0 to 9 are permitted."}))

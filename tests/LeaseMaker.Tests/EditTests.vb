@@ -7,16 +7,11 @@ Public Class EditTests
 
     ' Opens the document's pages from Manage Documents > EDIT PAGES and hands frmEdit to work.
     Private Sub editPages(ByVal name As String, ByVal work As Action(Of frmEdit))
-        Dialogs.Next(Sub(f)
-                         Dim docs As frmDocuments = f
-                         Activate(docs)
-                         docs.grdDocuments.ClearSelection()
-                         docs.grdDocuments.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(2).Value) = name).Selected = True
-                         Dialogs.Next(Sub(e) work(e))
-                         docs.btnDocumentEditText.PerformClick()
-                         docs.btnClose.PerformClick()
-                     End Sub)
-        LeaseMaker.My.MyProject.Forms.frmMain.itmDocuments.PerformClick()
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, name)
+                            Dialogs.Next(Sub(e) work(e))
+                            docs.btnDocumentEditText.PerformClick()
+                        End Sub)
     End Sub
 
     Private Shared Sub insertField(ByVal e As frmEdit, ByVal name As String)

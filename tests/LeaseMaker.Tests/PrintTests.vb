@@ -4,41 +4,6 @@ Imports System.IO
 Public Class PrintTests
     Inherits ProgramTest
 
-    Private Shared ReadOnly Pdf As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF")
-    Private since As Date
-
-    <SetUp>
-    Public Sub NotePrintStart()
-        since = Now
-    End Sub
-
-    ''' <summary>
-    ''' The text of the PDFs printed since the test began, oldest first, once count of them have
-    ''' landed.
-    ''' </summary>
-    Protected Function Printed(ByVal count As Integer) As String()
-        Dim files() As FileInfo = {}
-        For i As Integer = 1 To 120
-            If Directory.Exists(Pdf) Then files = New DirectoryInfo(Pdf).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= since).OrderBy(Function(f) f.Name.Length).ThenBy(Function(f) f.Name).ToArray()
-            If files.Length >= count Then Exit For
-            Threading.Thread.Sleep(250)
-        Next
-        Threading.Thread.Sleep(1500)
-        files = New DirectoryInfo(Pdf).GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= since).OrderBy(Function(f) f.Name.Length).ThenBy(Function(f) f.Name).ToArray()
-        Return files.Select(Function(f) pdfText(f.FullName)).ToArray()
-    End Function
-
-    Private Shared Function pdfText(ByVal file As String) As String
-        Dim info As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -")
-        info.UseShellExecute = False
-        info.RedirectStandardOutput = True
-        Using p As Process = Process.Start(info)
-            Dim s As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return s
-        End Using
-    End Function
-
     Protected Function Document(ByVal type As String, ByVal name As String, ByVal rtf As String) As Integer
         Dim d As New Documents(type, name, name & " description", "")
         d.save()

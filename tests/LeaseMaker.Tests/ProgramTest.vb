@@ -8,11 +8,13 @@ Imports Microsoft.Win32
 ''' </summary>
 Public MustInherit Class ProgramTest
     Protected Data As String
+    Private started As Date
     Private oldLocation As Object
     Protected Shared ReadOnly Here As String = AppDomain.CurrentDomain.BaseDirectory
 
     <SetUp>
     Public Sub MakeDataFolder()
+        started = Now
         Data = Path.Combine(Path.GetTempPath(), "lm-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Data)
         File.Copy(Path.Combine(Here, "Documents", "InsertFields.dat"), Path.Combine(Data, "InsertFields.dat"))
@@ -68,6 +70,50 @@ Public MustInherit Class ProgramTest
         Application.DoEvents()
         GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' Opens Files > Manage Documents, hands the window to work, then closes it.
+    ''' </summary>
+    Protected Shared Sub ManageDocuments(ByVal work As Action(Of frmDocuments))
+        Dialogs.Next(Sub(f)
+                         Dim docs As frmDocuments = f
+                         Activate(docs)
+                         work(docs)
+                         docs.btnClose.PerformClick()
+                     End Sub)
+        LeaseMaker.My.MyProject.Forms.frmMain.itmDocuments.PerformClick()
+    End Sub
+
+    Protected Shared Sub ChooseRow(ByVal grid As DataGridView, ByVal column As Integer, ByVal text As String)
+        grid.ClearSelection()
+        grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(column).Value) = text).Selected = True
+    End Sub
+
+    ''' <summary>
+    ''' The text of the PDFs that the printer stand-in made since the test began, in the order
+    ''' printed, once count of them have landed.
+    ''' </summary>
+    Protected Function Printed(ByVal count As Integer) As String()
+        Dim pdf As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF"))
+        Dim files() As FileInfo = {}
+        For i As Integer = 0 To 120
+            Threading.Thread.Sleep(IIf(files.Length >= count, 1500, 250))
+            If pdf.Exists Then files = pdf.GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= started).OrderBy(Function(f) f.Name.Length).ThenBy(Function(f) f.Name).ToArray()
+            If files.Length >= count AndAlso i > 0 Then Exit For
+        Next
+        Return files.Select(Function(f) pdfText(f.FullName)).ToArray()
+    End Function
+
+    Private Shared Function pdfText(ByVal file As String) As String
+        Dim info As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -")
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Using p As Process = Process.Start(info)
+            Dim s As String = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return s
+        End Using
+    End Function
 
     Protected Shared Sub Choose(ByVal list As ListBox, ByVal text As String)
         For i As Integer = 0 To list.Items.Count - 1
