@@ -60,6 +60,19 @@ Public Class DocumentTests
     End Sub
 
     <Test>
+    Public Sub DocumentTypeMustBeTemplateClauseOrRider()
+        Start()
+        Dialogs.Answer("OK")
+        Dim d As New Documents("X", "Odd", "", "")
+        Assert.That(d.getName, [Is].Null)
+        d = New Documents("r", "Pets", "", "")
+        Dialogs.Answer("OK")
+        d.setType("Z")
+        Assert.That(d.getDocType, [Is].EqualTo("r"))
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"Document type not valid", "Document type not valid"}))
+    End Sub
+
+    <Test>
     Public Sub EditDocument()
         Start()
         Dim pets As Documents = document("R", "Pets")

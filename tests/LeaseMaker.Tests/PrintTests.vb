@@ -93,7 +93,7 @@ Public Class PrintTests
             "apartment=^apartment>|prior=^priorApartment>|term=^term>|years=^termYears>|months=^termMonths>|days=^termDays>|" &
             "start=^leaseStart>|end=^leaseEnd>|legal=^legalRent>|paid=^paidRent>|security=^security>|priorSecurity=^priorSecurity>|" &
             "disc=^promptPayDisc>|b=^buildingName>,^buildingAddress1>,^buildingAddress2>,^buildingCity>,^buildingState>,^buildingZip>|" &
-            "o=^ownerName>,^ownerAddress1>,^ownerAddress2>,^ownerAddress3>,^ownerBank>|short=^dateShort>|long=^dateLong>|"
+            "o=^ownerName>,^ownerAddress1>,^ownerAddress2>,^ownerAddress3>,^ownerBank>|short=^dateShort>|long=^dateLong>|unknown=^noSuchField>|"
         Document("T", "Lease", fields.Replace("|", "\par ") & "page=" & convertText.createNewFld("pageNumber") & convertText.createNewFld("pageBreak") & "page=" & convertText.createNewFld("pageNumber"))
         Document("R", "Pets", "Pets ^renterName:3>")
         Document("R", "Parking", "Parking ^apartment>")
@@ -117,13 +117,46 @@ Public Class PrintTests
                                         "start=" & Format(#3/1/2027#, "Short Date"), "end=" & Format(#8/31/2028#, "Short Date"),
                                         "legal=1,200.00", "paid=1,150.50", "security=1,300.00", "priorSecurity=900.00", "disc=25.00",
                                         "b=Elm Court,1 Elm St,Suite 2,Springfield,IL,62701", "o=Owner Co,9 Main St,Floor 3,Capital City,First Bank",
-                                        "short=" & Format(Now, "Short Date"), "long=" & Format(Now, "MMMM d, yyyy"), "page=1"}
+                                        "short=" & Format(Now, "Short Date"), "long=" & Format(Now, "MMMM d, yyyy"), "unknown=" & vbLf, "page=1"}
             StringAssert.Contains(expected, text)
         Next
         Assert.That(lease.Length, [Is].GreaterThanOrEqualTo(2))
         StringAssert.Contains("page=2", lease(1))
         StringAssert.Contains("Pets Cy Young", pages(1))
         StringAssert.Contains("Storage", pages(2))
+    End Sub
+
+    <Test>
+    Public Sub TemplateWrittenInTheEditorIsConvertedAndFilledInPrint()
+        Dim main As frmMain = Start()
+        building()
+        Call New Documents("T", "Lease", "", "").save()
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
+                            Dialogs.Next(Sub(f)
+                                             Dim e As frmEdit = f
+                                             e.rtbText.SelectedText = "Tenant "
+                                             e.cmbFields.SelectedIndex = e.cmbFields.FindStringExact("Renter Name")
+                                             e.cmdInsert.PerformClick()
+                                             e.rtbText.SelectedText = " in "
+                                             e.cmbFields.SelectedIndex = e.cmbFields.FindStringExact("Apartment")
+                                             e.cmdInsert.PerformClick()
+                                             e.cmdSave.PerformClick()
+                                             e.cmdClose.PerformClick()
+                                         End Sub)
+                            Dialogs.Next(Sub(r)
+                                             CType(r, frmRenterInfo).RenterNumber.Value = 2
+                                             Dialogs.Click(r, "OK")
+                                         End Sub)
+                            docs.btnDocumentEditText.PerformClick()
+                            Dialogs.Answer("Yes")
+                            docs.cmdConvert.PerformClick()
+                        End Sub)
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstLeases, "Lease")
+        printFromMain(main, {Ann, Bob}, "PRINT")
+        StringAssert.Contains("Tenant Bob Jones in 4B", Printed(1)(0))
     End Sub
 
     <Test>

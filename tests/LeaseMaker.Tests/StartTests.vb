@@ -50,6 +50,7 @@ Public Class StartTests
         Assert.That(m.save(), [Is].True)
         Assert.That(LeaseMaster.loadByName("two year").getCopies, [Is].EqualTo(2))
         Assert.That(New Leases(m.getId, 0, d.getId).insert(), [Is].True)
+        Assert.That(New Leases(m.getId, 0, d.getId).insert(), [Is].False, "a second rider in the same place")
         Assert.That(New BuildingLeases(b.getID, m.getId).save(), [Is].True)
         Assert.That(BuildingLeases.loadBySecondary(CStr(b.getID))(0).getLeaseId, [Is].EqualTo(m.getId))
         Assert.That(Leases.load(CStr(m.getId))(0).getDocumentId, [Is].EqualTo(CStr(d.getId)))
