@@ -102,6 +102,15 @@ Public Class frmDocuments
         grdDocuments.Refresh()
     End Sub
 
+    ' Mono raises no Activated when a dialog over this window closes; it enables the window again.
+    Private Sub frmDocuments_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+        If Enabled And IsHandleCreated Then
+            BeginInvoke(New MethodInvoker(Sub()
+                                              If Not IsDisposed Then frmDocuments_Activated(sender, e)
+                                          End Sub))
+        End If
+    End Sub
+
     Private Sub btnLeaseAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeaseAdd.Click
         frmLeases.ShowDialog()
     End Sub

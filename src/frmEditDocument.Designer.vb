@@ -45,6 +45,7 @@ Partial Class frmEditDocument
         'txtID
         '
         Me.txtID.ReadOnly = True
+        Me.txtID.TabStop = False
         Me.txtID.Location = New System.Drawing.Point(98, 12)
         Me.txtID.Name = "txtID"
         Me.txtID.Size = New System.Drawing.Size(80, 20)

@@ -104,6 +104,16 @@ Public Class frmMain
 
     End Sub
 
+    ' Mono raises no Activated when a dialog over this window closes; it enables the window again.
+    ' The rebuild is posted, so that it follows what the closing dialog's caller does next.
+    Private Sub frmMain_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.EnabledChanged
+        If Enabled And IsHandleCreated Then
+            BeginInvoke(New MethodInvoker(Sub()
+                                              If Not IsDisposed Then frmMain_Activated(sender, e)
+                                          End Sub))
+        End If
+    End Sub
+
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         saveForm(Me)

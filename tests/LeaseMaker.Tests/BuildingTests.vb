@@ -26,7 +26,8 @@ Public Class BuildingTests
                          Dialogs.Click(f, "SAVE")
                      End Sub)
         main.cmdAddBuilding.PerformClick()
-        Activate(main)
+        ' The main window's lists are rebuilt once the dialog over it has closed.
+        Application.DoEvents()
         Assert.That(Texts(main.lstBuildings), [Is].EqualTo({"Elm Court"}))
         Assert.That(Buildings.load()(0).getOwnerBank, [Is].EqualTo("First Bank"))
     End Sub

@@ -52,7 +52,7 @@ Public Class DocumentTests
                             Dialogs.Answer("OK")
                             Dialogs.Answer("CANCEL")
                             docs.btnDocumentAdd.PerformClick()
-                            Activate(docs)
+                            Application.DoEvents()
                             Assert.That(names(docs.grdDocuments, 2), [Is].EqualTo({"Doc 0", "Doc 1", "Doc 2"}))
                         End Sub)
         Assert.That(Documents.load().Select(Function(d) d.getDocType), [Is].EqualTo({"T", "C", "R"}))

@@ -21,11 +21,15 @@ Public Class SavedRenterTests
             If name = "Lease" Then template = d.getId Else If name = "Pets" Then pets = d.getId Else parking = d.getId
         Next
         Activate(main)
+        Return main
+    End Function
+
+    ' Chooses the building, the template and its Parking rider, as they are before each PRINT.
+    Private Shared Sub chooseLease(ByVal main As frmMain)
         Choose(main.lstBuildings, "Elm Court")
         Choose(main.lstLeases, "Lease")
         main.lstRiders.SetItemChecked(main.lstRiders.FindStringExact("Parking"), True)
-        Return main
-    End Function
+    End Sub
 
     Private Shared Sub fill(ByVal t As frmTenant, ByVal name As String, Optional ByVal second As String = Nothing)
         t.txtName.Text = name
@@ -59,6 +63,7 @@ Public Class SavedRenterTests
                          Next
                          t.cmdClose.PerformClick()
                      End Sub)
+        chooseLease(main)
         main.cmdPrint.PerformClick()
     End Sub
 
@@ -154,6 +159,7 @@ Public Class SavedRenterTests
                          Assert.That({t.txtName.Text, t.txtApartment.Text, t.tabRenter.TabCount.ToString}, [Is].EqualTo({"Ann Smith", "4B", "2"}))
                          t.cmdClose.PerformClick()
                      End Sub)
+        chooseLease(main)
         main.cmdPrint.PerformClick()
     End Sub
 
