@@ -78,4 +78,24 @@ Public Class EditTests
         text.LoadFile(Path.Combine(Data, "Lease.rtf"))
         StringAssert.StartsWith("Signed. Lease for", text.Text)
     End Sub
+    <Test>
+    Public Sub FormatRangeLaysTextOutPageByPage()
+        Dim box As New RichTextBoxEx
+        box.Text = String.Join(" ", Enumerable.Repeat("The renter pays the rent on the first day of each month.", 600))
+        Using page As New Bitmap(850, 1100), g As Graphics = Graphics.FromImage(page)
+            Dim e As New Printing.PrintPageEventArgs(g, New Rectangle(100, 100, 650, 900), New Rectangle(0, 0, 850, 1100), New Printing.PageSettings)
+            Dim first As Integer = box.FormatRange(True, e, 0, box.TextLength)
+            Assert.That(first, [Is].GreaterThan(0).And.LessThan(box.TextLength))
+            Assert.That(box.FormatRange(False, e, 0, box.TextLength), [Is].EqualTo(first))
+            Dim pages As Integer = 1
+            Dim nextChar As Integer = first
+            While nextChar < box.TextLength
+                nextChar = box.FormatRange(True, e, nextChar, box.TextLength)
+                pages += 1
+            End While
+            box.FormatRangeDone()
+            Assert.That(nextChar, [Is].EqualTo(box.TextLength))
+            Assert.That(pages, [Is].GreaterThan(2))
+        End Using
+    End Sub
 End Class
