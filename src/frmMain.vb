@@ -117,7 +117,8 @@ Public Class frmMain
     Private Sub frmMain_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         saveForm(Me)
-        ' A selector window shares the main window's connection, which stays open for it.
+        ' A selector window's connection, opened anew by its Main.main, is the one the main window
+        ' goes on using, so it stays open.
         If cmdPrint.Text = "CONTINUE" Then
             Exit Sub
         End If
