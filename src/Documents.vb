@@ -444,6 +444,9 @@ Public Class Documents
         ' The image file is datPath\name.extension. It is stretched to the full page bounds
         ' with no regard to its aspect ratio.
         im = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(datPath + "\" + name + "." + extension)))
+        ' The field places are in hundredths of an inch, but Mono's printer Graphics draws text
+        ' at one point a unit (it places the image as .NET does).
+        Dim scale As Single = IIf(System.Type.GetType("Mono.Runtime") Is Nothing, 1, 0.72)
         bnds = im.GetBounds(GraphicsUnit.Document)
         bnds.Width = e.PageBounds.Width
         bnds.Height = e.PageBounds.Height
@@ -477,13 +480,14 @@ Public Class Documents
                     strdat = prt
                 End If
                 If Not printRaw Then
-                    strdat = processImageField(strdat, pages, ol)
+                    ' A renter block's RTF paragraphs are drawn as lines.
+                    strdat = processImageField(strdat, pages, ol).Replace("\par ", vbCrLf)
                 End If
                 ' Columns two and three are coordinates scaled by 98 into drawing units, so
                 ' 1.5 lands at 147. Val yields 0 for non-numeric text, which puts the string
                 ' at the page edge.
-                x = Val(lst.GetValue(1).ToString()) * 98
-                y = Val(lst.GetValue(2).ToString()) * 98
+                x = Val(lst.GetValue(1).ToString()) * 98 * scale
+                y = Val(lst.GetValue(2).ToString()) * 98 * scale
                 e.Graphics.DrawString(strdat, fnt, Brushes.Black, x, y)
             End While
         Catch ex As Exception

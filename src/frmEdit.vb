@@ -1,4 +1,5 @@
 Imports System.Drawing.Printing
+Imports System.Text.RegularExpressions
 
 ''' <summary>
 ''' Edits a rich-text document's pages. The caller sets curDocId and curFilename (the document's
@@ -9,6 +10,10 @@ Public Class frmEdit
     Public curDocId As Integer
     Public curFilename As String
     Private find As New FindResults
+    ' Mono's RichTextBox drops a whole {\field ...} group when it reads RTF. So each merge field, as
+    ' convertText.createNewFld writes it, is shown as its ^name> marker and saved as a field again.
+    Private Shared ReadOnly mergeField As New Regex("\{\\field\{\\\*\\fldinst\{MERGEFIELD ([^}]*)\}\}\{\\\*\\wpfldparam\{\1\}\}\{\\fldrslt\{\1\}\}\}")
+    Private fields As New List(Of String)
 
     Private Function fileName() As String
         Return datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & curFilename & ".rtf"
@@ -21,7 +26,11 @@ Public Class frmEdit
         cmbFields.ValueMember = "Display"
         ' A new document has no file yet and starts as an empty page.
         If IO.File.Exists(fileName()) Then
-            rtbText.LoadFile(fileName())
+            Dim rtf As String = mergeField.Replace(IO.File.ReadAllText(fileName()), Function(m As Match)
+                                                                                      fields.Add(m.Groups(1).Value)
+                                                                                      Return startDelim & m.Groups(1).Value & endDelim
+                                                                                  End Function)
+            rtbText.LoadFile(New IO.MemoryStream(System.Text.Encoding.UTF8.GetBytes(rtf)), RichTextBoxStreamType.RichText)
         End If
         rtbText.Modified = False
     End Sub
@@ -62,12 +71,16 @@ Public Class frmEdit
     End Sub
 
     Private Sub findNext()
-        Dim p As Integer
-        If find.getOptReverse Then
-            p = find.getRTF.Find(find.getFindString, 0, find.getPosition - 1, find.getOptions)
-        Else
-            p = find.getRTF.Find(find.getFindString, find.getPosition - 1, find.getOptions)
-        End If
+        Dim p As Integer = -1
+        Try
+            If find.getOptReverse Then
+                p = find.getRTF.Find(find.getFindString, 0, find.getPosition - 1, find.getOptions)
+            Else
+                p = find.getRTF.Find(find.getFindString, find.getPosition - 1, find.getOptions)
+            End If
+        Catch ex As IndexOutOfRangeException
+            ' Mono's Find throws on an empty string, which is found nowhere.
+        End Try
         If p < 0 Then
             MsgBox("""" & find.getFindString & """ not found")
             Exit Sub
@@ -93,6 +106,11 @@ Public Class frmEdit
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         rtbText.SaveFile(fileName())
+        Dim text As String = IO.File.ReadAllText(fileName())
+        For Each name As String In fields
+            text = text.Replace(startDelim & name & endDelim, createNewFld(name))
+        Next
+        IO.File.WriteAllText(fileName(), text)
         rtbText.Modified = False
     End Sub
 

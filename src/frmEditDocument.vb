@@ -19,6 +19,7 @@ Public Class frmEditDocument
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim doc As Documents
+        Dim oldName As String = ""
         If newFlag Then
             doc = New Documents(docTypes(cmbType.SelectedIndex), txtName.Text, txtDescription.Text, extension)
             ' The constructor has shown its message and left the document unnamed.
@@ -27,6 +28,7 @@ Public Class frmEditDocument
             End If
         Else
             doc = Documents.load(txtID.Text)
+            oldName = doc.getName
             doc.setType(docTypes(cmbType.SelectedIndex))
             doc.setName(txtName.Text)
             doc.setDescription(txtDescription.Text)
@@ -34,6 +36,13 @@ Public Class frmEditDocument
         If Not doc.save() Then
             MsgBox("Could not save record")
             Exit Sub
+        End If
+        ' The other commands find a document's files by its name, so a renamed document's files
+        ' follow it.
+        If Not newFlag AndAlso doc.getName <> oldName Then
+            For Each ext As String In {IIf(doc.getExtension.Trim = "", ".rtf", "." & doc.getExtension), Documents.DOCUMENT_FORMAT_EXTENSION, ".fld"}
+                If IO.File.Exists(datPath & "\" & oldName & ext) Then IO.File.Move(datPath & "\" & oldName & ext, datPath & "\" & doc.getName & ext)
+            Next
         End If
         frmDocuments.newDocName = doc.getName
         saved = True

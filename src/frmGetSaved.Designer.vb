@@ -131,7 +131,7 @@ Partial Class frmGetSaved
         '
         'frmGetSaved
         '
-        Me.AutoScaleDimensions = New System.Drawing.SizeF(9.0!, 17.0!)
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(714, 315)
         Me.Controls.Add(Me.cmdRemove)

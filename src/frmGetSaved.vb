@@ -68,8 +68,9 @@ Public Class frmGetSaved
         printClass = Nothing
 
         frmTenant.getSaved = False
-        frmTenant.Close()
-        frmTenant.Dispose()
+        ' The renter window closes when it is back on top: Mono closes no window while a dialog
+        ' over it is open, and disposing it then leaves its ShowDialog waiting.
+        frmTenant.DialogResult = DialogResult.Cancel
         MyBase.Close()
         MyBase.Dispose()
 

@@ -94,7 +94,7 @@ Public Class frmImageEdit
                     lbl.Text = currentRow.GetValue(0).ToString
                     lbl.Tag = "LeaseMakerField:" & Format(Val(currentRow.GetValue(1).ToString), "00.000") & "/" & Format(Val(currentRow.GetValue(2).ToString), "00.000")
                     lbl.BackColor = System.Drawing.Color.Aqua
-                    lbl.Size = New System.Drawing.Size(95, 15)
+                    lbl.Size = New System.Drawing.Size(95, 20) ' Mono draws no text in a label too short for a line of its font
 
                     ' Stored form units are scaled to the current panel. For example, with
                     ' Main.formWidth 100, an x of 50 on a 484-wide panel gives Left 242.
@@ -244,7 +244,7 @@ Public Class frmImageEdit
             ' A new field starts at the top-left, and its Tag agrees with that position.
             lbl.Tag = "LeaseMakerField:0/0"
             lbl.BackColor = System.Drawing.Color.Aqua
-            lbl.Size = New System.Drawing.Size(95, 15)
+            lbl.Size = New System.Drawing.Size(95, 20) ' Mono draws no text in a label too short for a line of its font
             lbl.Top = 0
             lbl.Left = 0
             lbl.Visible = True
@@ -258,6 +258,7 @@ Public Class frmImageEdit
             AddHandler lbl.MouseEnter, New System.EventHandler(AddressOf lbl_MouseEnter)
             AddHandler lbl.PreviewKeyDown, New System.Windows.Forms.PreviewKeyDownEventHandler(AddressOf Label1_PreviewKeyDown)
             Me.Controls.Add(lbl)
+            dirty = True
 
             For Each f As Control In Me.Controls
                 If f.GetType.ToString = "System.Windows.Forms.Label" Then
@@ -409,6 +410,7 @@ Public Class frmImageEdit
         labelCurrent.Tag = ""
         Me.Controls.Remove(labelCurrent)
         labelCurrent.Dispose()
+        dirty = True
     End Sub
     Private Sub Label1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.MouseEnter
         cmbFields.Enabled = True

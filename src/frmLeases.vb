@@ -213,6 +213,10 @@ Public Class frmLeases
             End If
         Else
             leaseMstr = New LeaseMaster(txtName.Text, txtDescription.Text, lease, 1)
+            ' LeaseMaster has refused the name and said why: nothing is saved.
+            If IsNothing(leaseMstr.getName) Then
+                Exit Sub
+            End If
         End If
         If leaseMstr.save Then
             '

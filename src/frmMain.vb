@@ -259,10 +259,12 @@ Public Class frmMain
     ''' </summary>
     Private Sub lstBuildingDocuments_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstBuildingDocuments.Click
         lstLeases.SelectedIndex = -1
+        lstLeases.SelectedIndex = -1 ' Mono: the first -1 only moves a data-bound selection to row 0
     End Sub
 
     Private Sub lstLeases_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstLeases.Click
         lstBuildingDocuments.SelectedIndex = -1
+        lstBuildingDocuments.SelectedIndex = -1 ' Mono: the first -1 only moves a data-bound selection to row 0
     End Sub
 
     Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPrint.Click
@@ -282,6 +284,9 @@ Public Class frmMain
             MsgBox("Either a Building Document or a Lease must be selected")
             Exit Sub
         End If
+        ' Each PRINT starts from no riders; only those of this lease and the checked ones are added.
+        riders = Nothing
+        printRiders = Nothing
         ' If both lists have a selection, the building document wins and the lease template is
         ' ignored.
         If Not IsNothing(selectedBuildingId) Then
@@ -364,8 +369,9 @@ Public Class frmMain
         If cmdPrint.Text = "CONTINUE" Then
             printClass = Nothing
             frmTenant.getSaved = False
-            frmTenant.Close()
-            frmTenant.Dispose()
+            ' The renter window closes when it is back on top: Mono closes no window while a dialog
+            ' over it is open, and disposing it then leaves its ShowDialog waiting.
+            frmTenant.DialogResult = DialogResult.Cancel
         End If
         Me.Close()
         Dispose()
@@ -391,7 +397,7 @@ Public Class frmMain
             Case DialogResult.OK
                 Dim datNew As String = dlgDataLocation.SelectedPath
                 If Not Trim(datNew) = "" Then
-                    If Not System.IO.File.Exists(datNew & "\" & "InsertFields" & ".dat") And Not System.IO.File.Exists(datNew & "\" & "LeaseLetters" & ".mdb") Then
+                    If Not System.IO.File.Exists(datNew & "\" & "InsertFields" & ".dat") Or Not System.IO.File.Exists(datNew & "\" & "LeaseLetters" & ".mdb") Then
                         MsgBox("One or more required files not found at new location. Using original data location.")
                         Exit Sub
                     End If
@@ -478,10 +484,12 @@ Public Class frmMain
 
     Private Sub cmdClearStandard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearStandard.Click
         Me.lstBuildingDocuments.SelectedIndex = -1
+        Me.lstBuildingDocuments.SelectedIndex = -1 ' Mono: the first -1 only moves a data-bound selection to row 0
     End Sub
 
     Private Sub cmdClearLease_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearLease.Click
         Me.lstLeases.SelectedIndex = -1
+        Me.lstLeases.SelectedIndex = -1 ' Mono: the first -1 only moves a data-bound selection to row 0
     End Sub
 
     Private Sub cmdClearRiders_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClearRiders.Click

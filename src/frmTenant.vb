@@ -128,6 +128,7 @@ Public Class frmTenant
             For i = 0 To Me.tabRenter.TabPages.Count - 1
                 Me.tabRenter.TabPages.Item(i).Text = "Renter " & Str(i + 1)
             Next
+            r = Me.tabRenter.TabPages.Count
         End If
     End Sub
 
@@ -370,6 +371,12 @@ Public Class frmTenant
         Catch ex As Exception
             Me.Close()
         End Try
+        ' CANCEL in the list, or CLOSE in the selector, closes this window now that it is back on top.
+        If DialogResult = DialogResult.Cancel Then
+            Me.Close()
+            Me.Dispose()
+            Exit Sub
+        End If
         ' In saved mode, choosing nothing closes the dialog rather than leaving it empty.
         If getSaved And IsNothing(printClass) Then
             Me.Close()
@@ -409,6 +416,8 @@ Public Class frmTenant
                     Me.tabRenter.TabPages.RemoveAt(i)
                 Next
             End If
+            ' cmdAdd numbers the tabs it adds from the one kept.
+            r = 1
             Dim rtr() As clsRenter = printClass.getRenters()
             If Not IsNothing(rtr) Then
                 For i = 0 To rtr.Length - 1

@@ -230,6 +230,28 @@ Public Class DocumentTests
     End Sub
 
     <Test>
+    Public Sub StandardLeaseWithoutANameIsNotSaved()
+        Start()
+        document("T", "Lease")
+        document("R", "Pets")
+        ManageDocuments(Sub(docs)
+                            Dialogs.Next(Sub(f)
+                                             Dim l As frmLeases = f
+                                             Choose(l.lstLease, "Lease")
+                                             l.lstAvailable.SetSelected(0, True)
+                                             l.btnAdd.PerformClick()
+                                             Dialogs.Answer("OK")
+                                             l.btnSave.PerformClick()
+                                         End Sub)
+                            docs.btnLeaseAdd.PerformClick()
+                            Activate(docs)
+                            Assert.That(docs.grdMaster.Rows.Count, [Is].EqualTo(0))
+                        End Sub)
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"Name cannot be empty"}))
+        Assert.That(LeaseMaster.load(), [Is].Empty)
+    End Sub
+
+    <Test>
     Public Sub SetCopiesFromZeroToNineAndRefuseOthers()
         Start()
         Dim lease As Documents = document("T", "Lease")

@@ -43,6 +43,9 @@ Public Class EditTests
                                e.rtbText.SelectedText = ". The apartment is bright."
                                Assert.That(e.rtbText.Text, [Is].EqualTo("Lease for ^renterName:2> of apartment ^apartment>. The apartment is bright."))
 
+                               Dialogs.Answer("OK")
+                               e.cmdFind.PerformClick()
+                               Assert.That(e.rtbText.Text, [Is].EqualTo("Lease for ^renterName:2> of apartment ^apartment>. The apartment is bright."))
                                e.txtFind.Text = "apartment"
                                e.cmdFind.PerformClick()
                                Assert.That({e.rtbText.SelectionStart, e.rtbText.SelectionLength}, [Is].EqualTo({28, 9}))
@@ -64,7 +67,7 @@ Public Class EditTests
                                e.cmdSave.PerformClick()
                                e.cmdClose.PerformClick()
                            End Sub)
-        Assert.That(Dialogs.Messages, [Is].EqualTo({"""Apartment"" not found"}))
+        Assert.That(Dialogs.Messages, [Is].EqualTo({""""" not found", """Apartment"" not found"}))
         Dim settings As strPageSetup = getPageSettings("Lease")
         Assert.That({settings.pag.Margins.Left, settings.pag.Landscape}, [Is].EqualTo({50, True}))
 

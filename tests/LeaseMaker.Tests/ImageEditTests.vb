@@ -30,14 +30,19 @@ Public Class ImageEditTests
         GetType(Control).GetMethod("OnMouseEnter", Hidden).Invoke(l, New Object() {EventArgs.Empty})
     End Sub
 
-    <Test>
-    Public Sub PlaceMoveDeleteSaveReopenAndPrintFields()
+    ' Starts the program with a scanned page "Scan" whose one field is ^apartment> at (1, 2).
+    Private Sub startWithScan()
         Start()
         Call New Documents("T", "Scan", "", "png").save()
         Using b As New Bitmap(85, 110)
             b.Save(Path.Combine(Data, "Scan.png"), Imaging.ImageFormat.Png)
         End Using
         File.WriteAllLines(Path.Combine(Data, "Scan.fld"), {"^apartment>,1,2"})
+    End Sub
+
+    <Test>
+    Public Sub PlaceMoveDeleteSaveReopenAndPrintFields()
+        startWithScan()
         Dim dropped As Single
         editPage(Sub(e)
                      Assert.That(e.Text, [Is].EqualTo("Editing Scanned Document: Scan.png"))
@@ -95,5 +100,24 @@ Public Class ImageEditTests
         Dim text As String = Printed(1)(0)
         StringAssert.Contains("apartment", text)
         StringAssert.Contains("buildingName", text)
+    End Sub
+
+    <Test>
+    Public Sub AddingOrDeletingAFieldIsAChangeToSave()
+        startWithScan()
+        editPage(Sub(e)
+                     e.cmbFields.SelectedIndex = e.cmbFields.FindStringExact("Building Name")
+                     Dialogs.Answer("No")
+                     e.cmdExit.PerformClick()
+                 End Sub)
+        editPage(Sub(e)
+                     hover(field(e, "^apartment>"))
+                     e.Delete.PerformClick()
+                     hover(e.Label1)
+                     Dialogs.Answer("No")
+                     e.cmdExit.PerformClick()
+                 End Sub)
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"Save your changes before exiting?", "Save your changes before exiting?"}))
+        Assert.That(File.ReadAllLines(Path.Combine(Data, "Scan.fld")), [Is].EqualTo({"^apartment>,1,2"}))
     End Sub
 End Class

@@ -62,12 +62,24 @@ Public Class PrintTests
         main.cmdPrint.PerformClick()
     End Sub
 
+    ' Every word of text lands in order, each inside the page's margins of an inch (72 points).
+    Private Shared Sub assertLaidOut(ByVal words As List(Of Word), ByVal text As String)
+        Assert.That(words.Select(Function(w) w.Text), [Is].EqualTo(text.Split({" "c, ChrW(10)}, StringSplitOptions.RemoveEmptyEntries)))
+        For Each w As Word In words
+            Dim margins As RectangleF = w.PageBox
+            margins.Inflate(-71, -71)
+            Assert.That(margins.Contains(w.Box), w.Text & " on page " & w.Page & " lands at " & w.Box.ToString)
+        Next
+    End Sub
+
     <Test>
     Public Sub PrintBuildingStandardLeaseAndRiderWithTheirCopies()
         Dim main As frmMain = Start()
         Dim b As Buildings = building()
-        Dim lease As Integer = Document("T", "Lease", "Lease for ^renter> in apartment ^apartment> of ^buildingName>, rent ^paidRent>.")
-        Dim rider As Integer = Document("R", "Pets", "Pet rider for ^apartment>, owner ^ownerName>")
+        Dim clause As String = " The renter keeps the apartment clean and in good repair and pays the rent on the first day of each month."
+        Dim lease As Integer = Document("T", "Lease", "Lease for ^renter> in apartment ^apartment> of ^buildingName>, rent ^paidRent>." & String.Concat(Enumerable.Repeat(clause, 8)) & "\par Signed.")
+        Dim rules As IEnumerable(Of String) = Enumerable.Range(1, 70).Select(Function(i) "Rule " & i & " for pets in ^apartment>.")
+        Dim rider As Integer = Document("R", "Pets", "Pet rider for ^apartment>, owner ^ownerName>\par " & String.Join("\par ", rules))
         Dim master As New LeaseMaster("Two Year", "", lease, 2)
         master.save()
         Call New Leases(master.getId, 0, rider).insert()
@@ -83,6 +95,10 @@ Public Class PrintTests
         StringAssert.Contains("5 Oak Ave", pages(0))
         StringAssert.Contains("in apartment 4B of Elm Court, rent 1,150.50.", pages(0))
         StringAssert.Contains("Pet rider for 4B, owner Owner Co", pages(2))
+        Dim words() As List(Of Word) = PrintedWords(3)
+        assertLaidOut(words(0), "Lease for Ann Smith 5 Oak Ave Springfield, IL 62702 in apartment 4B of Elm Court, rent 1,150.50." & String.Concat(Enumerable.Repeat(clause, 8)) & " Signed.")
+        assertLaidOut(words(2), "Pet rider for 4B, owner Owner Co " & String.Join(" ", rules).Replace("^apartment>", "4B"))
+        Assert.That(words(2).Last.Page, [Is].EqualTo(2))
     End Sub
 
     <Test>
@@ -160,6 +176,110 @@ Public Class PrintTests
     End Sub
 
     <Test>
+    Public Sub ConvertedTemplateEditedInTheEditorKeepsItsFields()
+        Dim main As frmMain = Start()
+        building()
+        Document("T", "Lease", "Lease for ^renterName> in ^apartment>.")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
+                            Dialogs.Next(Sub(f)
+                                             Dim e As frmEdit = f
+                                             Assert.That(e.rtbText.Text.Trim(), [Is].EqualTo("Lease for ^renterName> in ^apartment>."))
+                                             e.rtbText.Select(0, 0)
+                                             e.rtbText.SelectedText = "Signed "
+                                             e.cmdSave.PerformClick()
+                                             e.cmdClose.PerformClick()
+                                         End Sub)
+                            docs.btnDocumentEditText.PerformClick()
+                        End Sub)
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstLeases, "Lease")
+        printFromMain(main, {Ann}, "PRINT")
+        StringAssert.Contains("Signed Lease for Ann Smith in 4B.", Printed(1)(0))
+    End Sub
+
+    <Test>
+    Public Sub RenamedDocumentIsOpenedAndPrintedUnderItsNewName()
+        Dim main As frmMain = Start()
+        building()
+        Document("T", "Lease", "Lease for ^apartment>.")
+        File.WriteAllText(Path.Combine(Data, "Lease.fmt"), "settings")
+        ManageDocuments(Sub(docs)
+                            ChooseRow(docs.grdDocuments, 2, "Lease")
+                            Dialogs.Next(Sub(f)
+                                             CType(f, frmEditDocument).txtName.Text = "Main Lease"
+                                             Dialogs.Click(f, "SAVE")
+                                         End Sub)
+                            docs.btnDocumentEdit.PerformClick()
+                            Application.DoEvents()
+                            ChooseRow(docs.grdDocuments, 2, "Main Lease")
+                            Dialogs.Next(Sub(f)
+                                             Assert.That(CType(f, frmEdit).rtbText.Text.Trim(), [Is].EqualTo("Lease for ^apartment>."))
+                                             Dialogs.Click(f, "CLOSE")
+                                         End Sub)
+                            docs.btnDocumentEditText.PerformClick()
+                        End Sub)
+        Assert.That(Directory.GetFiles(Data, "*Lease.*").Select(Function(f) Path.GetFileName(f)), [Is].EquivalentTo({"Main Lease.rtf", "Main Lease.fmt"}))
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstLeases, "Main Lease")
+        printFromMain(main, {Ann}, "PRINT")
+        StringAssert.Contains("Lease for 4B.", Printed(1)(0))
+    End Sub
+
+    <Test>
+    Public Sub EachPrintStartsFromNoRiders()
+        Dim main As frmMain = Start()
+        building()
+        Document("T", "Lease", "Lease")
+        Document("T", "Notice", "Notice")
+        Document("R", "Pets", "Pets")
+        Document("R", "Parking", "Parking")
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstLeases, "Lease")
+        main.lstRiders.SetItemChecked(0, True)
+        main.lstRiders.SetItemChecked(1, True)
+        printFromMain(main, {Ann}, "PRINT")
+        Printed(3)
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstLeases, "Notice")
+        printFromMain(main, {Ann}, "PRINT")
+        Dim pages() As String = Printed(4)
+        Assert.That(pages.Select(Function(p) p.Trim()), [Is].EqualTo({"Lease", "Parking", "Pets", "Notice"}))
+    End Sub
+
+    <Test>
+    Public Sub ClearSelectionAndTheOtherListLeaveOnlyTheChosenDocument()
+        Dim main As frmMain = Start()
+        Dim b As Buildings = building()
+        For Each name As String In {"Two Year", "One Year"}
+            Dim master As New LeaseMaster(name, "", Document("T", name.Replace(" ", ""), name & " lease"), 1)
+            master.save()
+            Call New BuildingLeases(b.getID, master.getId).save()
+        Next
+        Document("T", "Alpha", "Alpha lease")
+        Document("T", "Beta", "Beta lease")
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        ' Each list's second row is chosen, then cleared by its button or by a choice in the other list.
+        Choose(main.lstBuildingDocuments, "One Year")
+        main.cmdClearStandard.PerformClick()
+        Choose(main.lstLeases, "Beta")
+        main.cmdClearLease.PerformClick()
+        Assert.That({main.lstBuildingDocuments.SelectedIndex, main.lstLeases.SelectedIndex}, [Is].EqualTo({-1, -1}))
+        Choose(main.lstLeases, "Beta")
+        Choose(main.lstBuildingDocuments, "One Year")
+        Assert.That({main.lstBuildingDocuments.SelectedIndex, main.lstLeases.SelectedIndex}, [Is].EqualTo({1, -1}))
+        Choose(main.lstLeases, "Beta")
+        Assert.That({main.lstBuildingDocuments.SelectedIndex, main.lstLeases.SelectedIndex}, [Is].EqualTo({-1, 1}))
+        printFromMain(main, {Ann}, "PRINT")
+        Assert.That(Printed(1).Select(Function(p) p.Trim()), [Is].EqualTo({"Beta lease"}))
+    End Sub
+
+    <Test>
     Public Sub MissingEntriesAreRefusedAndNothingPrinted()
         Dim main As frmMain = Start()
         building()
@@ -199,23 +319,39 @@ Public Class PrintTests
     End Sub
 
     <Test>
-    Public Sub ImageDocumentIsPrintedWithItsFieldsFilled()
+    Public Sub ImageDocumentIsPrintedFillingThePageWithItsFieldsInPlace()
         Dim main As frmMain = Start()
         building()
         Dim scan As New Documents("T", "Scan", "", "png")
         scan.save()
-        Using b As New Bitmap(85, 110)
+        ' A white page whose bottom right quarter is black.
+        Using b As New Bitmap(80, 120), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.White)
+            g.FillRectangle(Brushes.Black, 60, 90, 20, 30)
             b.Save(Path.Combine(Data, "Scan.png"), Imaging.ImageFormat.Png)
         End Using
-        File.WriteAllLines(Path.Combine(Data, "Scan.fld"), {"^apartment>,1,1", "^renterName:2>,1,2", "^buildingName>,1,3"})
+        File.WriteAllLines(Path.Combine(Data, "Scan.fld"), {"^apartment>,1,1", "^renter:2>,1,2", "^renter:>,4,4", "^buildingName>,1,10"})
         Activate(main)
         Choose(main.lstBuildings, "Elm Court")
         Choose(main.lstLeases, "Scan")
         printFromMain(main, {Ann, Bob}, "PRINT")
-        Dim pages() As String = Printed(1)
-        StringAssert.Contains("4B", pages(0))
-        StringAssert.Contains("Bob Jones", pages(0))
-        StringAssert.Contains("Elm Court", pages(0))
+        Dim words As List(Of Word) = PrintedWords(1)(0)
+        Assert.That(String.Join(" ", words.Select(Function(w) w.Text)), [Is].EqualTo("4B Bob Jones 7 Pine Rd Salem, OR 97301 Ann Smith 5 Oak Ave Springfield, IL 62702 Bob Jones 7 Pine Rd Salem, OR 97301 Elm Court"))
+        ' A field at (x, y) lands x and y times 98 hundredths of an inch (0.72 points each) from the page's corner,
+        ' each line of a renter block under the one before.
+        For Each place As String In {"4B:1:1", "Bob:1:2", "7:1:2.23", "Salem,:1:2.46", "Ann:4:4", "Springfield,:4:4.46", "Elm:1:10"}
+            Dim p() As String = place.Split(":"c)
+            Dim w As Word = words.First(Function(x) x.Text = p(0))
+            Assert.That({w.Box.X, w.Box.Y}, [Is].EqualTo({Val(p(1)) * 98 * 0.72, Val(p(2)) * 98 * 0.72}).Within(3), p(0))
+        Next
+        ' The image fills the page: its black quarter is the page's bottom right quarter.
+        Dim info As New ProcessStartInfo("pdftoppm", "-r 20 -png -singlefile """ & PrintedFiles(1)(0) & """ """ & Path.Combine(Data, "page") & """")
+        info.UseShellExecute = False
+        Process.Start(info).WaitForExit()
+        Using page As New Bitmap(New MemoryStream(File.ReadAllBytes(Path.Combine(Data, "page.png"))))
+            Dim dark As Func(Of Double, Double, Boolean) = Function(x, y) page.GetPixel(CInt(x * page.Width), CInt(y * page.Height)).GetBrightness() < 0.5
+            Assert.That({dark(0.7, 0.7), dark(0.77, 0.77), dark(0.98, 0.98), dark(0.5, 0.98), dark(0.98, 0.5)}, [Is].EqualTo({False, True, True, False, False}))
+        End Using
     End Sub
 
     <Test>

@@ -94,6 +94,42 @@ Public MustInherit Class ProgramTest
     ''' printed, once count of them have landed.
     ''' </summary>
     Protected Function Printed(ByVal count As Integer) As String()
+        Return PrintedFiles(count).Select(Function(f) pdfText(f, "-layout")).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' A printed word and its box on its page (counted from 1), in points from the top left corner.
+    ''' </summary>
+    Protected Class Word
+        Public Text As String
+        Public Page As Integer
+        Public Box, PageBox As RectangleF
+    End Class
+
+    ''' <summary>
+    ''' The words of each PDF that Printed would read, with the places where they land.
+    ''' </summary>
+    Protected Function PrintedWords(ByVal count As Integer) As List(Of Word)()
+        Dim number As New Text.RegularExpressions.Regex("[\d.]+")
+        Return PrintedFiles(count).Select(Function(f)
+                                              Dim words As New List(Of Word)
+                                              Dim page As Integer = 0
+                                              Dim pageBox As RectangleF
+                                              For Each line As String In pdfText(f, "-bbox").Split(ChrW(10))
+                                                  Dim n() As Single = number.Matches(line).Cast(Of Text.RegularExpressions.Match).Select(Function(m) CSng(Val(m.Value))).ToArray()
+                                                  If line.Contains("<page ") Then
+                                                      page += 1
+                                                      pageBox = New RectangleF(0, 0, n(0), n(1))
+                                                  ElseIf line.Contains("<word ") Then
+                                                      words.Add(New Word With {.Page = page, .PageBox = pageBox, .Box = RectangleF.FromLTRB(n(0), n(1), n(2), n(3)),
+                                                                               .Text = Net.WebUtility.HtmlDecode(line.Substring(line.IndexOf(">") + 1).Replace("</word>", "").Trim()).Replace(ChrW(&HFB01), "fi").Replace(ChrW(&HFB02), "fl")})
+                                                  End If
+                                              Next
+                                              Return words
+                                          End Function).ToArray()
+    End Function
+
+    Protected Function PrintedFiles(ByVal count As Integer) As String()
         Dim pdf As New DirectoryInfo(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "PDF"))
         Dim files() As FileInfo = {}
         For i As Integer = 0 To 120
@@ -101,11 +137,11 @@ Public MustInherit Class ProgramTest
             If pdf.Exists Then files = pdf.GetFiles("*.pdf").Where(Function(f) f.LastWriteTime >= started).OrderBy(Function(f) f.Name.Length).ThenBy(Function(f) f.Name).ToArray()
             If files.Length >= count AndAlso i > 0 Then Exit For
         Next
-        Return files.Select(Function(f) pdfText(f.FullName)).ToArray()
+        Return files.Select(Function(f) f.FullName).ToArray()
     End Function
 
-    Private Shared Function pdfText(ByVal file As String) As String
-        Dim info As New ProcessStartInfo("pdftotext", "-layout """ & file & """ -")
+    Private Shared Function pdfText(ByVal file As String, ByVal mode As String) As String
+        Dim info As New ProcessStartInfo("pdftotext", mode & " """ & file & """ -")
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         Using p As Process = Process.Start(info)

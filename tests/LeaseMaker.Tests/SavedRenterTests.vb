@@ -134,17 +134,27 @@ Public Class SavedRenterTests
     End Sub
 
     <Test>
-    Public Sub CloseInTheSelectorDropsTheRenter()
+    Public Sub CloseInTheSelectorOrCancelInTheListDropsTheRenter()
         Dim main As frmMain = prepare()
         save(main, "Ann Smith")
-        Dialogs.Answer("LOAD")
-        Dialogs.Answer("CLOSE")
-        main.cmdLoad.PerformClick()
-        Assert.That(printClass, [Is].Null)
-        Assert.That(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name), [Is].EqualTo({"frmMain"}))
-        Activate(main)
-        Assert.That(main.Enabled, [Is].True)
-        Assert.That(Texts(main.lstBuildings), [Is].EqualTo({"Elm Court"}))
+        ' CLOSE in the selector from Load Previous Renter, then CLOSE in the selector and CANCEL in the
+        ' list from LOAD in the renter window that PRINT opens.
+        For Each answers As String In {"LOAD CLOSE", "PRINT LOAD LOAD CLOSE", "PRINT LOAD CANCEL"}
+            For Each caption As String In answers.Replace("PRINT ", "").Split(" "c)
+                Dialogs.Answer(caption)
+            Next
+            If answers.StartsWith("PRINT") Then
+                chooseLease(main)
+                main.cmdPrint.PerformClick()
+            Else
+                main.cmdLoad.PerformClick()
+            End If
+            Assert.That(printClass, [Is].Null)
+            Assert.That(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name), [Is].EqualTo({"frmMain"}))
+            Activate(main)
+            Assert.That(main.Enabled, [Is].True)
+            Assert.That(Texts(main.lstBuildings), [Is].EqualTo({"Elm Court"}))
+        Next
     End Sub
 
     <Test>
@@ -153,10 +163,19 @@ Public Class SavedRenterTests
         save(main, "Ann Smith")
         Dialogs.Next(Sub(f)
                          Dim t As frmTenant = f
+                         t.cmdAdd.PerformClick()
+                         Dim added() As String = t.tabRenter.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray()
                          Dialogs.Answer("LOAD")
                          Dialogs.Answer("CONTINUE")
                          t.cmdLoad.PerformClick()
                          Assert.That({t.txtName.Text, t.txtApartment.Text, t.tabRenter.TabCount.ToString}, [Is].EqualTo({"Ann Smith", "4B", "2"}))
+                         ' The tabs read as ADD numbers them, after LOAD and after REMOVE.
+                         Assert.That(t.tabRenter.TabPages.Cast(Of TabPage).Select(Function(p) p.Text), [Is].EqualTo(added))
+                         t.tabRenter.SelectedIndex = 1
+                         Dialogs.Answer("Yes")
+                         t.cmdRemove.PerformClick()
+                         t.cmdAdd.PerformClick()
+                         Assert.That(t.tabRenter.TabPages(1).Text, [Is].EqualTo(added(1)))
                          t.cmdClose.PerformClick()
                      End Sub)
         chooseLease(main)

@@ -85,12 +85,16 @@ Public Class StartTests
     <Test>
     Public Sub SetDataLocationRefusesAFolderWithoutTheFiles()
         Dim main As frmMain = Start()
-        Dim empty As String = Path.Combine(Data, "empty")
-        Directory.CreateDirectory(empty)
-        Dialogs.Next(Sub(f) chooseFolder(f, empty))
-        Dialogs.Answer("OK")
-        main.SetDataLocationToolStripMenuItem.PerformClick()
-        Assert.That(Dialogs.Messages, [Is].EqualTo({"One or more required files not found at new location. Using original data location."}))
+        ' A folder with neither file, and one with each file alone.
+        For Each only As String In {"", "InsertFields.dat", "LeaseLetters.mdb"}
+            Dim folder As String = Path.Combine(Data, "only" & only)
+            Directory.CreateDirectory(folder)
+            If only <> "" Then File.Copy(Path.Combine(Data, only), Path.Combine(folder, only))
+            Dialogs.Next(Sub(f) chooseFolder(f, folder))
+            Dialogs.Answer("OK")
+            main.SetDataLocationToolStripMenuItem.PerformClick()
+        Next
+        Assert.That(Dialogs.Messages, [Is].EqualTo(Enumerable.Repeat("One or more required files not found at new location. Using original data location.", 3)))
         Assert.That(datPath, [Is].EqualTo(Data))
         Assert.That(Registry.CurrentUser.OpenSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options").GetValue("DataLocation"), [Is].EqualTo(Data))
     End Sub
