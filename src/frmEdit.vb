@@ -105,8 +105,7 @@ Public Class frmEdit
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        rtbText.SaveFile(fileName())
-        Dim text As String = IO.File.ReadAllText(fileName())
+        Dim text As String = rtbText.Rtf
         For Each name As String In fields
             text = text.Replace(startDelim & name & endDelim, createNewFld(name))
         Next

@@ -191,6 +191,8 @@ Namespace Global.WPDynamic
             ' Whole lines only, which fit the rectangle, so nothing need be clipped: Mono clips the text
             ' drawn in a rectangle short of its right edge.
             Dim format As New StringFormat(StringFormatFlags.LineLimit Or StringFormatFlags.NoClip)
+            ' The margins are in hundredths of an inch; Mono's printer Graphics draws one unit as one point.
+            Dim scale As Single = IIf(Type.GetType("Mono.Runtime") Is Nothing, 1, 0.72)
             Using doc As New PrintDocument
                 If printerName <> "" Then doc.PrinterSettings.PrinterName = printerName
                 doc.PrinterSettings.Duplex = IIf(Memo.PrintParameter.DuplexMode = 2, Duplex.Vertical, Duplex.Simplex)
@@ -198,8 +200,6 @@ Namespace Global.WPDynamic
                                               Dim pageEnd As Integer = text.IndexOf(Chr(12), pos)
                                               If pageEnd < 0 Then pageEnd = text.Length
                                               Dim page As String = text.Substring(pos, pageEnd - pos)
-                                              ' The margins are in hundredths of an inch; Mono's printer Graphics draws one unit as one point.
-                                              Dim scale As Single = IIf(Type.GetType("Mono.Runtime") Is Nothing, 1, 0.72)
                                               Dim area As New RectangleF(e.MarginBounds.X * scale, e.MarginBounds.Y * scale, e.MarginBounds.Width * scale, e.MarginBounds.Height * scale)
                                               Dim fitted, lines As Integer
                                               e.Graphics.MeasureString(page, font, area.Size, format, fitted, lines)
