@@ -251,6 +251,13 @@ Public Class Dialogs
             Return
         End If
         If pending Then Return
+        ' Mono's Close ignores a dialog while the window manager still has a modal form under it
+        ' active, so an answer waits until its dialog is active.
+        Dim active As Form = Form.ActiveForm
+        If active IsNot Nothing AndAlso active IsNot top AndAlso active.Modal AndAlso idle < 100 Then
+            idle += 1
+            Return
+        End If
         idle = 0
         If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(top)))
         ' Posted rather than run here, so that ticks go on while the answer opens dialogs of its own.
