@@ -372,9 +372,11 @@ Public Class frmTenant
             Me.Close()
         End Try
         ' CANCEL in the list, or CLOSE in the selector, closes this window now that it is back on top.
+        ' It is disposed from the message loop: disposed while it loads (LOAD PREVIOUS RENTER), Mono's
+        ' ShowDialog leaves behind a quit message that ends the program.
         If DialogResult = DialogResult.Cancel Then
             Me.Close()
-            Me.Dispose()
+            BeginInvoke(New MethodInvoker(AddressOf Dispose))
             Exit Sub
         End If
         ' In saved mode, choosing nothing closes the dialog rather than leaving it empty.

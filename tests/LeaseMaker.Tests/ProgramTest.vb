@@ -72,6 +72,34 @@ Public MustInherit Class ProgramTest
     End Sub
 
     ''' <summary>
+    ''' Does work in a message loop, as LeaseMaker.exe runs its main window, and fails if the loop
+    ''' ends of itself, as the program would.
+    ''' </summary>
+    Protected Shared Sub InMessageLoop(ByVal work As Action)
+        Dim failure As Exception = Nothing
+        Dim lasted As Boolean = False
+        Dim context As New ApplicationContext
+        Dim later As New Timer With {.Interval = 1000}
+        AddHandler later.Tick, Sub()
+                                   later.Stop()
+                                   lasted = True
+                                   context.ExitThread()
+                               End Sub
+        LeaseMaker.My.MyProject.Forms.frmMain.BeginInvoke(Sub()
+                                                               Try
+                                                                   work()
+                                                               Catch ex As Exception
+                                                                   failure = ex
+                                                               End Try
+                                                               later.Start()
+                                                           End Sub)
+        Application.Run(context)
+        later.Dispose()
+        If failure IsNot Nothing Then Throw failure
+        Assert.That(lasted, [Is].True, "the program's message loop ended")
+    End Sub
+
+    ''' <summary>
     ''' Opens Files > Manage Documents, hands the window to work, then closes it.
     ''' </summary>
     Protected Shared Sub ManageDocuments(ByVal work As Action(Of frmDocuments))

@@ -137,18 +137,20 @@ Public Class SavedRenterTests
     Public Sub CloseInTheSelectorOrCancelInTheListDropsTheRenter()
         Dim main As frmMain = prepare()
         save(main, "Ann Smith")
-        ' CLOSE in the selector from Load Previous Renter, then CLOSE in the selector and CANCEL in the
-        ' list from LOAD in the renter window that PRINT opens.
-        For Each answers As String In {"LOAD CLOSE", "PRINT LOAD LOAD CLOSE", "PRINT LOAD CANCEL"}
+        ' CANCEL in the list and CLOSE in the selector from Load Previous Renter, then CLOSE in the
+        ' selector and CANCEL in the list from LOAD in the renter window that PRINT opens.
+        For Each answers As String In {"CANCEL", "LOAD CLOSE", "PRINT LOAD LOAD CLOSE", "PRINT LOAD CANCEL"}
             For Each caption As String In answers.Replace("PRINT ", "").Split(" "c)
                 Dialogs.Answer(caption)
             Next
-            If answers.StartsWith("PRINT") Then
-                chooseLease(main)
-                main.cmdPrint.PerformClick()
-            Else
-                main.cmdLoad.PerformClick()
-            End If
+            InMessageLoop(Sub()
+                              If answers.StartsWith("PRINT") Then
+                                  chooseLease(main)
+                                  main.cmdPrint.PerformClick()
+                              Else
+                                  main.cmdLoad.PerformClick()
+                              End If
+                          End Sub)
             Assert.That(printClass, [Is].Null)
             Assert.That(Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name), [Is].EqualTo({"frmMain"}))
             Activate(main)
