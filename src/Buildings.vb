@@ -116,20 +116,20 @@ Public Class Buildings
     Protected Function fill(ByVal dr As DataRow) As Buildings
         Try
             Me.ID = CInt(dr(SQL_COL_ID))
-            Me.Name = CStr(dr(SQL_COL_NAME))
-            Me.Address1 = CStr(dr(SQL_COL_ADDRESS1))
-            Me.Address2 = CStr(dr(SQL_COL_ADDRESS2))
-            Me.City = CStr(dr(SQL_COL_CITY))
-            Me.State = CStr(dr(SQL_COL_STATE))
-            Me.Zip = CStr(dr(SQL_COL_ZIP))
-            Me.Telephone = CStr(dr(SQL_COL_TELEPHONE))
-            Me.Fax = CStr(dr(SQL_COL_FAX))
-            Me.Contact = CStr(dr(SQL_COL_CONTACT))
-            Me.OwnerAddress1 = CStr(dr(SQL_COL_OWNER_ADDRESS1))
-            Me.OwnerAddress2 = CStr(dr(SQL_COL_OWNER_ADDRESS2))
-            Me.OwnerAddress3 = CStr(dr(SQL_COL_OWNER_ADDRESS3))
-            Me.OwnerBank = CStr(dr(SQL_COL_OWNER_BANK))
-            Me.OwnerName = CStr(dr(SQL_COL_OWNER_NAME))
+            Me.Name = dr(SQL_COL_NAME).ToString
+            Me.Address1 = dr(SQL_COL_ADDRESS1).ToString
+            Me.Address2 = dr(SQL_COL_ADDRESS2).ToString
+            Me.City = dr(SQL_COL_CITY).ToString
+            Me.State = dr(SQL_COL_STATE).ToString
+            Me.Zip = dr(SQL_COL_ZIP).ToString
+            Me.Telephone = dr(SQL_COL_TELEPHONE).ToString
+            Me.Fax = dr(SQL_COL_FAX).ToString
+            Me.Contact = dr(SQL_COL_CONTACT).ToString
+            Me.OwnerAddress1 = dr(SQL_COL_OWNER_ADDRESS1).ToString
+            Me.OwnerAddress2 = dr(SQL_COL_OWNER_ADDRESS2).ToString
+            Me.OwnerAddress3 = dr(SQL_COL_OWNER_ADDRESS3).ToString
+            Me.OwnerBank = dr(SQL_COL_OWNER_BANK).ToString
+            Me.OwnerName = dr(SQL_COL_OWNER_NAME).ToString
         Catch ex As Exception
 
         End Try
@@ -146,7 +146,8 @@ Public Class Buildings
         ' retrieve data
         ds = f.loadByPrimaryKey(CStr(id))
 
-        ' store it in object
+        ' store it in object; an ID with no record gives Nothing
+        If ds.Tables(0).Rows.Count = 0 Then Return Nothing
         dr = ds.Tables(0).Rows(0)
         Return f.fill(dr)
     End Function

@@ -102,11 +102,12 @@ Public Class Documents
             ID = CInt(dr(SQL_COL_ID))
             type = CStr(dr(SQL_COL_TYPE))
             name = CStr(dr(SQL_COL_NAME))
-            description = CStr(dr(SQL_COL_DESCRIPTION))
+            description = dr(SQL_COL_DESCRIPTION).ToString
             length = CSng(dr(SQL_COL_PAGE_LENGTH))
             extension = CStr(dr(SQL_COL_EXTENSION))
         Catch
-
+            ' A row that cannot be read gives no document.
+            Return Nothing
         End Try
         Return Me
     End Function
@@ -332,6 +333,14 @@ Public Class Documents
 
         If display Then
             setUpPage(ol, pn)
+            If Not imageDoc Then
+                ' Rich text is previewed from its file through the page handlers below.
+                myRichTextBoxEx = New RichTextBoxEx
+                myRichTextBoxEx.LoadFile(fp)
+                AddHandler pdoc.BeginPrint, AddressOf printDoc_BeginPrint
+                AddHandler pdoc.PrintPage, AddressOf printDoc_PrintPage
+                AddHandler pdoc.EndPrint, AddressOf printDoc_EndPrint
+            End If
             pdp = New PrintPreviewDialog
             pdp.Document = pdoc
             pdp.Height = 780
@@ -363,6 +372,8 @@ Public Class Documents
                     ' Cancelling returns an empty string, so the caller can tell that nothing
                     ' was printed.
                     If prd.ShowDialog = DialogResult.Cancel Then           ' Allow the user to chooose the printer.
+                        editor.DisposeEditor()
+                        RemoveHandler editor.OnFieldGetText, AddressOf processField
                         Return ""
                     End If
                     prt = prd.PrinterSettings.PrinterName
@@ -491,7 +502,11 @@ Public Class Documents
                 e.Graphics.DrawString(strdat, fnt, Brushes.Black, x, y)
             End While
         Catch ex As Exception
+        Finally
+            If Not IsNothing(parser) Then parser.Close()
         End Try
+        im.Dispose()
+        fnt.Dispose()
         ' Each image form prints as exactly one page.
         e.HasMorePages = False
     End Sub
@@ -538,12 +553,13 @@ Public Class Documents
             strDat = Format(ol, "###")
         Else
             Dim sp As Integer = InStr(f, ":")
-            If sp > 0 And LCase(f).Substring(0, 3) = "cl-" Then  ' This is a clause
+            If sp > 0 And LCase(f).StartsWith("cl-") Then  ' This is a clause
 
 
                 Try
                     Dim tr As IO.TextReader = New IO.StreamReader(datPath + "\" + Mid(f, sp + 1) + ".rtf")
                     strDat = tr.ReadToEnd()
+                    tr.Close()
                     Contents.DeleteField()
                 Catch ex As Exception
 
@@ -653,6 +669,7 @@ Public Class Documents
                     Dim formId As Integer = CInt(Val(Mid(f, 1, sp - 1)))
                     doc = Documents.load(Str(formId))
                     If Not IsNothing(doc) Then
+                        doc.editor = New WPDLLInt
                         strDat = doc.setUpPage(ol, pn)
                     End If
                 Catch ex As Exception

@@ -42,10 +42,12 @@ Public Class LeaseMaster : Inherits clsDB
         Try
             Me.Id = dr(SQL_COL_ID)
             Me.Name = dr(SQL_COL_NAME)
-            Me.Description = dr(SQL_COL_DESCRIPTION)
+            Me.Description = dr(SQL_COL_DESCRIPTION).ToString
             Me.TemplateId = dr(SQL_COL_TEMPLATE_ID)
             Me.copies = dr(SQL_COL_COPIES)
         Catch
+            ' No row, or a column that cannot be read: there is no lease master to return.
+            Return Nothing
         End Try
         Return Me
     End Function

@@ -159,6 +159,7 @@ Module Main
       Loop
       parser.Close()
     Catch ex As Exception
+      If Not IsNothing(parser) Then parser.Close()
       MsgBox(ex.Message & " : " & appath & "\" & insertFile)
     End Try
   End Sub
@@ -232,6 +233,7 @@ Module Main
     regKey.SetValue("Left", frm.Left, RegistryValueKind.DWord)
     regKey.SetValue("Width", frm.Width, RegistryValueKind.DWord)
     regKey.SetValue("Height", frm.Height, RegistryValueKind.DWord)
+    regKey.Close()
   End Sub
 
   Public Function getForm(ByVal frm As Form) As Rectangle
@@ -240,6 +242,7 @@ Module Main
     regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\DORLELIA\LeaseMaker\Forms\" & frm.Name)
     If Not IsNothing(regKey) Then
       getForm = New Rectangle(CInt(Val(regKey.GetValue("Left", frm.Left))), CInt(Val(regKey.GetValue("Top", frm.Top))), CInt(Val(regKey.GetValue("Width", frm.Width))), CInt(Val(regKey.GetValue("Height", frm.Height))))
+      regKey.Close()
     Else
       getForm = New Rectangle(frm.Left, frm.Top, frm.Width, frm.Height)
     End If

@@ -65,6 +65,8 @@ Public Class Tasks
                 inLen = InStr(inText, "\viewkind")
                 If inLen = 0 Then
                     retval = inText
+                    fm.Dispose()
+                    testGr.Dispose()
                     Exit Sub
                 End If
 
@@ -168,7 +170,11 @@ Public Class Tasks
                     resultStr &= nextWord
                 End If
                 retval = resultStr
+                fm.Dispose()
+                testGr.Dispose()
+            Else
+                retval = inText
             End If
-        Loop
+        Loop While False
     End Sub
 End Class

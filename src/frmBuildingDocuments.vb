@@ -5,7 +5,7 @@ Public Class frmBuildingDocuments
 
     Public curBuildingId As Integer
 
-    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Deactivate
+    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         Me.leaseItems.Clear()
         selectedItems.Clear()
     End Sub
@@ -95,6 +95,7 @@ escape:
                 ' selected.
                 leaseItems.Remove(col.Item(i))
             Next
+            changed = True
         End If
 
         Me.lstSelected.DataSource = selectedItems
@@ -121,6 +122,7 @@ escape:
                 Me.leaseItems.Add(New clsLeaseItem(item.LongName, item.ShortName))
                 selectedItems.Remove(col.Item(i))
             Next
+            changed = True
         End If
 
         Me.lstSelected.DataSource = Nothing
@@ -225,6 +227,7 @@ escape:
             selectedItems.Item(i) = selectedItems.Item(i - 1)
             selectedItems.Item(i - 1) = dTemp
         Next
+        changed = True
 
         Me.lstSelected.DataSource = Nothing
         Me.lstSelected.DataSource = Me.selectedItems
@@ -261,6 +264,7 @@ escape:
             selectedItems.Item(i + 1) = selectedItems.Item(i)
             selectedItems.Item(i) = dTemp
         Next
+        changed = True
 
         Me.lstSelected.DataSource = Nothing
         Me.lstSelected.DataSource = Me.selectedItems

@@ -9,11 +9,13 @@ Public Class frmCopies
     Private loading As Boolean = True
     Private dirty As Boolean = False
 
-    Private Sub frmCopies_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmCopies_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dirty Then
             ' Closing the form by other means with unsaved edits goes through the same save
-            ' prompt.
+            ' prompt, and its Cancel keeps the form open.
             cmdCancel_Click(sender, e)
+            e.Cancel = dirty
+            If e.Cancel Then Exit Sub
         End If
         grdDocuments.Rows.Clear()
     End Sub
@@ -22,6 +24,7 @@ Public Class frmCopies
         If leaseId <= 0 Then
             MsgBox("No document ID passed.")
             Me.Close()
+            Exit Sub
         End If
         Dim docMstr As Documents
         Dim i As Integer = 0
@@ -100,10 +103,9 @@ Public Class frmCopies
             Dim docId As Integer
 
             For i = 0 To grdDocuments.Rows.Count - 1
-                ' Row 0 is taken to be the template row because Load adds it first; its ID cell
+                ' The template row, which Load adds first when the template loads; its ID cell
                 ' holds the lease ID, not a document ID.
-                If (i = 0) Then
-                    ' first row contains the template ID!
+                If grdDocuments.Rows(i).Cells.Item("Type").Value = "Template" Then
                     numCopies = grdDocuments.Rows(i).Cells.Item("Copies").Value
                     leaseMstr.setCopies(numCopies)
                     leaseMstr.save()

@@ -259,13 +259,15 @@ Public Class frmDocuments
                     Dim i As New System.Windows.Forms.RichTextBox
                     i.LoadFile(f)
                     i.SaveFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & ".rtf")
+                    i.Dispose()
                     i = Nothing
                 Else
                     My.Computer.FileSystem.CopyFile(f, datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & "." & extent)
                 End If
                 copyFlag = False
             End If
-        Catch
+        Catch ex As Exception
+            MsgBox("File not imported: " & ex.Message)
         End Try
 
         frmDocuments_Activated(sender, e)

@@ -31,15 +31,17 @@ Public Class frmGetSaved
         fn = Dir(datPath & fn)
         While fn <> ""
             ' A record that fails to read is skipped, so one bad file does not stop the listing.
+            ' Each record starts from an empty row, so none shows another's values.
+            ReDim s(4)
             Try
                 t = clsTenant.deSerialize(fn)
                 If Not IsNothing(t) Then
                     With t
 
                         Try
+                            s(3) = fn
                             s(0) = .getRenter(0).getName
                             s(2) = .getSavedOn
-                            s(3) = fn
                             ' The building lookup runs last, so a failure there still leaves this
                             ' record's renter, date and file name set.
                             s(1) = Buildings.load(.getBuildingId).getName
@@ -109,8 +111,9 @@ Public Class frmGetSaved
             End If
         Next
 
-        ' Blocks until frmMain closes; only then is this form disposed.
+        ' Blocks until frmMain closes; only then are it and this form disposed.
         f.ShowDialog()
+        f.Dispose()
 
         MyBase.Close()
         MyBase.Dispose()

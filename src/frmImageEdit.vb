@@ -54,8 +54,11 @@ Public Class frmImageEdit
         ' load document and resize to standard size
         Try
             Dim img As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(Main.datPath & "\" & curFilename & "." & doc.getExtension)))
+            img.Dispose()
         Catch ex As Exception
             MsgBox("Error retrieving image file: " & ex.Message)
+            Me.Close()
+            Exit Sub
         End Try
         Dim img0 As New Bitmap(New IO.MemoryStream(IO.File.ReadAllBytes(Main.datPath & "\" & curFilename & "." & doc.getExtension)))
         ' Every scan is redrawn onto the same 850x1100 page, so w/h is the same ratio for all
@@ -63,6 +66,8 @@ Public Class frmImageEdit
         Dim imgSave As New Bitmap(850, 1100)
         Dim g As Graphics = Graphics.FromImage(imgSave)
         g.DrawImage(img0, 0, 0, imgSave.Width + 1, imgSave.Height + 1)
+        g.Dispose()
+        img0.Dispose()
         pnlDocument.BackgroundImage = imgSave
 
         ' NOTE: this assumes that height and width are equal in the image and control panel
@@ -198,8 +203,9 @@ Public Class frmImageEdit
 
     End Sub
     Private Sub cmbFields_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbFields.KeyPress
+        If IsNothing(labelCurrent) Then Exit Sub
         With (labelCurrent)
-            Select Case e.KeyChar.ToString
+            Select Case AscW(e.KeyChar)
                 Case 40
                     .Top += 1
                     dirty = True
@@ -287,7 +293,7 @@ Public Class frmImageEdit
         lblCurrent.DoDragDrop(lblCurrent, DragDropEffects.Move)
 
         ' save the current position
-        lblCurrent.Tag = "LeaseMakerField:" & Format((lbl.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((lbl.Top / pnlDocument.Height * Main.formHeight), "00.000")
+        lblCurrent.Tag = "LeaseMakerField:" & Format((lblCurrent.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((lblCurrent.Top / pnlDocument.Height * Main.formHeight), "00.000")
 
         lblCurrent.Select()
     End Sub

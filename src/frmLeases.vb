@@ -8,7 +8,7 @@ Public Class frmLeases
 
     Public curLeaseId As Integer
 
-    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Deactivate
+    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         leaseItems.Clear()
         selectedItems.Clear()
         templateItems.Clear()
@@ -144,6 +144,7 @@ Public Class frmLeases
                 leaseItems.Remove(selIndexCollection(lp))   ' remove items from source list
 
             Next lp
+            changed = True
         End If
         lstSelected.DataSource = selectedItems
         lstSelected.DisplayMember = "LongName"
@@ -172,6 +173,7 @@ Public Class frmLeases
                 leaseItems.Add(New clsLeaseItem(k.LongName, k.ShortName))     '   add removed items
                 selectedItems.Remove(selIndexCollection(lp))              '   remove removed items from selected list
             Next lp
+            changed = True
         End If
         lstSelected.DataSource = Nothing
         lstSelected.Items.Clear()
@@ -188,34 +190,30 @@ Public Class frmLeases
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        save()
-        ' The form is disposed after save returns. A failed save shows its own message first.
+        ' A failed save shows its own message and keeps the form open with the user's edits.
+        If Not save() Then Exit Sub
         Close()
         Dispose()
     End Sub
-    Private Sub save()
+    Private Function save() As Boolean
         Dim lease As Integer = 0
         ' With no template chosen, the lease is saved with template id 0.
         If lstLease.SelectedIndex > -1 Then
             Dim v As clsLeaseItem = CType(lstLease.SelectedItem, clsLeaseItem)
             lease = CInt(Val(v.ShortName))
         End If
-        ' On an edit, the existing rider rows for this lease are deleted first. The loop below
-        ' inserts the whole selected list again, so the list must hold every rider, not just new
-        ' ones.
+        ' On an edit, the existing rider rows for this lease are deleted once the master record is
+        ' saved. The loop below inserts the whole selected list again, so the list must hold every
+        ' rider, not just new ones.
         If Me.curLeaseId > 0 Then
             leaseMstr.setName(txtName.Text)
             leaseMstr.setDescription(txtDescription.Text)
             leaseMstr.setTemplateId(lease)
-            Dim leaseObj As New Leases(curLeaseId, 0, 0)
-            If Not IsNothing(leaseObj) Then
-                leaseObj.delete()
-            End If
         Else
             leaseMstr = New LeaseMaster(txtName.Text, txtDescription.Text, lease, 1)
             ' LeaseMaster has refused the name and said why: nothing is saved.
             If IsNothing(leaseMstr.getName) Then
-                Exit Sub
+                Exit Function
             End If
         End If
         If leaseMstr.save Then
@@ -226,6 +224,10 @@ Public Class frmLeases
             leaseMstr = Nothing
             If Me.curLeaseId > 0 Then
                 leaseMstr = LeaseMaster.load(Me.curLeaseId)
+                Dim leaseObj As New Leases(curLeaseId, 0, 0)
+                If Not IsNothing(leaseObj) Then
+                    leaseObj.delete()
+                End If
             Else
                 ' A new record's id is found by its name, so this relies on txtName identifying a
                 ' single lease master.
@@ -248,14 +250,15 @@ Public Class frmLeases
             End If
         Else
             MsgBox("Could not save record")
-            Exit Sub
+            Exit Function
         End If
-    End Sub
+        Return True
+    End Function
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
         If changed Then
             Select Case MsgBox("Changes have been made. Save them?", MsgBoxStyle.YesNoCancel)
                 Case MsgBoxResult.Yes
-                    save()
+                    If Not save() Then Exit Sub
                 Case MsgBoxResult.Cancel
                     Exit Sub
             End Select
@@ -283,10 +286,9 @@ Public Class frmLeases
             Exit Sub        ' already top of list
         End If
         Dim y As Short
-        ' The loop swaps pairs from x down to 1, so the chosen rider ends at the top, not one
-        ' place up. For x = 3 it swaps 3/2, 2/1 and 1/0, leaving the old items 0 to 2 one place
-        ' lower.
-        For y = x To 1 Step -1
+        ' The chosen rider swaps with the one above it, so it moves one place up, as Down moves it
+        ' one place down.
+        For y = x To x
             Dim item1 As clsLeaseItem = CType(selectedItems.Item(y), clsLeaseItem)   'store
             selectedItems.Item(y) = selectedItems.Item(y - 1)
             selectedItems.Item(y - 1) = item1
@@ -295,6 +297,7 @@ Public Class frmLeases
         lstSelected.DataSource = selectedItems
         lstSelected.DisplayMember = "LongName"
         lstSelected.ValueMember = "ShortName"
+        changed = True
     End Sub
 
     Private Sub btnDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDown.Click
@@ -315,6 +318,7 @@ Public Class frmLeases
         Dim item1 As clsLeaseItem = CType(selectedItems.Item(x + 1), clsLeaseItem)   'store
         selectedItems.Item(x + 1) = selectedItems.Item(x)
         selectedItems.Item(x) = item1
+        changed = True
         lstSelected.DataSource = Nothing
         lstSelected.DataSource = selectedItems
         lstSelected.DisplayMember = "LongName"

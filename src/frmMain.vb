@@ -27,7 +27,8 @@ Public Class frmMain
             hlpMain.SetHelpNavigator(Me, HelpNavigator.TableOfContents)
         Catch ex As Exception
             MsgBox("frmMain.Load (call main.main): " & ex.Message)
-            Application.Exit()
+            ' No message loop runs yet for Application.Exit to end.
+            Environment.Exit(1)
         End Try
     End Sub
 
@@ -133,6 +134,7 @@ Public Class frmMain
             If IsNothing(printClass) Then
                 MsgBox("No renter information available")
                 Me.Dispose()
+                Exit Sub
             End If
             Me.Text = "Renter Document Selector"
         End If
@@ -297,6 +299,10 @@ Public Class frmMain
             bl = BuildingLeases.loadByPK(selectedBuildingId.ShortName)
             Dim leaseId As Integer = bl.getLeaseId
             Dim l As LeaseMaster = LeaseMaster.load(leaseId)
+            If IsNothing(l) Then
+                MsgBox("Cannot load lease data.")
+                Exit Sub
+            End If
             printDocId = l.getTemplateId
             ' copies(0) holds the main document's copy count and copies(n + 1) the count for
             ' printRiders(n), so copies is always one longer than printRiders.
@@ -322,9 +328,9 @@ Public Class frmMain
 
             If lstRiders.CheckedItems.Count > 0 Then
                 ReDim Preserve printRiders(lstRiders.CheckedItems.Count - 1 _
-                + IIf(leased.Length > 0, leased.Length, 0))
+                + rc)
                 ReDim Preserve riders(lstRiders.CheckedItems.Count - 1 _
-                + IIf(leased.Length > 0, leased.Length, 0))
+                + rc)
                 For i = 0 To lstRiders.CheckedItems.Count - 1
                     ReDim Preserve copies(i + rc + 1)
                     ' Riders added by hand always print one copy; only riders attached to the
@@ -441,6 +447,7 @@ Public Class frmMain
                         If Not dbvc.Equals(datPath) Then
                             MsgBox("Error writing to the registry.  New data location is not permanent.")
                         End If
+                        regOutKey.Close()
                         Me.Text = "DORLELIA Lease Maker - DataLocation=<" & datPath & ">"
                         ' The lists are reloaded from the newly opened database.
                         frmMain_Activated(sender, e)
@@ -476,7 +483,8 @@ Public Class frmMain
         frmTenant.getSaved = True
         Try
             frmTenant.ShowDialog()
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' Mono leaves this window disabled when the renter window closes while it loads.
         Me.Enabled = True

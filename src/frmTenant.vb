@@ -205,6 +205,7 @@ Public Class frmTenant
                                        txtPriorApartment.Text, CDec(Val(txtPriorSecurity.Text)), CDec(Val(txtPromptPayDisc.Text)), printBuildingId, printDocId, riders, printLeaseId)
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
         ' Matching is on the caption, so renaming a button changes what it does. Proof and Save
         ' stop here; any other caption prints the lease and riders.

@@ -96,6 +96,8 @@ Public Class BuildingTests
         Dialogs.Next(Sub(f)
                          Dim d As frmBuildingDocuments = f
                          Assert.That(Texts(d.lstAvailable), [Is].EqualTo({"One Year", "Two Year", "Commercial"}))
+                         ' Another window comes on top and goes, and the lists stay.
+                         MsgBox("elsewhere")
                          d.lstAvailable.SetSelected(0, True)
                          d.lstAvailable.SetSelected(2, True)
                          d.btnAdd.PerformClick()
@@ -112,6 +114,7 @@ Public Class BuildingTests
                          Assert.That(Texts(d.lstSelected), [Is].EqualTo({"Commercial", "One Year"}))
                          d.btnSave.PerformClick()
                      End Sub)
+        Dialogs.Answer("OK")
         Dialogs.Answer("CLOSE")
         main.cmdEditBuilding.PerformClick()
         Activate(main)
@@ -124,8 +127,9 @@ Public Class BuildingTests
                          d.lstSelected.ClearSelected()
                          d.lstSelected.SetSelected(0, True)
                          d.btnDown.PerformClick()
-                         d.btnSave.PerformClick()
+                         d.btnClose.PerformClick()
                      End Sub)
+        Dialogs.Answer("Yes")
         Dialogs.Answer("CLOSE")
         main.cmdEditBuilding.PerformClick()
         Activate(main)

@@ -125,18 +125,21 @@ Public Class DocumentTests
         End Using
         Start()
         ManageDocuments(Sub(docs)
-                            For Each f As String In {"lease.rtf:Imported", "scan.png:Scanned"}
+                            ' The second image under the same name finds its file there already.
+                            For Each f As String In {"lease.rtf:Imported", "scan.png:Scanned", "scan.png:Scanned"}
                                 Dim file As String = Path.Combine(source, f.Split(":"c)(0))
                                 Dialogs.Next(Sub(dlg)
                                                  CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(docs.dlgOpen), ComboBox).Text = file
                                                  Dialogs.Click(dlg, "Open")
                                              End Sub)
                                 editDocument(2, f.Split(":"c)(1))
+                                If docs.grdDocuments.Rows.Count = 2 Then Dialogs.Answer("OK")
                                 docs.cmdImport.PerformClick()
                             Next
                             Assert.That(docs.grdDocuments.Rows(1).Cells(2).Style.ForeColor, [Is].EqualTo(Color.DarkRed))
                         End Sub)
-        Assert.That(Documents.load().Select(Function(d) d.getName & "." & d.getExtension), [Is].EqualTo({"Imported.", "Scanned.png"}))
+        Assert.That(Documents.load().Select(Function(d) d.getName & "." & d.getExtension), [Is].EqualTo({"Imported.", "Scanned.png", "Scanned.png"}))
+        StringAssert.StartsWith("File not imported: ", Dialogs.Messages.Single())
         Dim text As New RichTextBox
         text.LoadFile(Path.Combine(Data, "Imported.rtf"))
         StringAssert.Contains("Imported ^apartment>", text.Text)
@@ -181,6 +184,7 @@ Public Class DocumentTests
         For Each rider As String In {"Pets", "Parking", "Storage"}
             document("R", rider)
         Next
+        Dim added() As String = Nothing
         ManageDocuments(Sub(docs)
                             Dialogs.Next(Sub(f)
                                              Dim l As frmLeases = f
@@ -188,13 +192,16 @@ Public Class DocumentTests
                                              l.txtDescription.Text = "standard"
                                              Choose(l.lstLease, "Lease")
                                              Assert.That(Texts(l.lstAvailable), [Is].EquivalentTo({"Parking", "Pets", "Storage"}))
-                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Parking"), True)
-                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Pets"), True)
+                                             For i As Integer = 0 To 2
+                                                 l.lstAvailable.SetSelected(i, True)
+                                             Next
                                              l.btnAdd.PerformClick()
+                                             added = Texts(l.lstSelected)
+                                             ' UP moves the third rider one place up.
                                              l.lstSelected.ClearSelected()
-                                             l.lstSelected.SetSelected(1, True)
+                                             l.lstSelected.SetSelected(2, True)
                                              l.btnUp.PerformClick()
-                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Parking", "Pets"}))
+                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({added(0), added(2), added(1)}))
                                              l.btnSave.PerformClick()
                                          End Sub)
                             docs.btnLeaseAdd.PerformClick()
@@ -203,12 +210,15 @@ Public Class DocumentTests
                             Dialogs.Next(Sub(f)
                                              Dim l As frmLeases = f
                                              Assert.That({l.txtName.Text, l.lstLease.Text}, [Is].EqualTo({"Two Year", "Lease"}))
-                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Parking", "Pets"}))
+                                             ' The copies window comes over the lease and goes, and its lists stay.
+                                             Dialogs.Answer("CANCEL")
+                                             l.cmdCopies.PerformClick()
+                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({added(0), added(2), added(1)}))
                                              l.lstSelected.ClearSelected()
                                              l.lstSelected.SetSelected(0, True)
                                              l.btnRemove.PerformClick()
                                              l.lstAvailable.ClearSelected()
-                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Storage"), True)
+                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact(added(0)), True)
                                              l.btnAdd.PerformClick()
                                              l.txtDescription.Text = "edited"
                                              l.btnSave.PerformClick()
@@ -218,7 +228,7 @@ Public Class DocumentTests
                         End Sub)
         Dim master As LeaseMaster = LeaseMaster.loadByName("Two Year")
         Assert.That({master.getDescription, Documents.load(CStr(master.getTemplateId)).getName}, [Is].EqualTo({"edited", "Lease"}))
-        Assert.That(Leases.load(CStr(master.getId)).Select(Function(l) Documents.load(l.getDocumentId).getName), [Is].EqualTo({"Pets", "Storage"}))
+        Assert.That(Leases.load(CStr(master.getId)).Select(Function(l) Documents.load(l.getDocumentId).getName), [Is].EqualTo({added(2), added(1), added(0)}))
 
         ManageDocuments(Sub(docs)
                             ChooseRow(docs.grdMaster, 1, "Two Year")
@@ -242,13 +252,36 @@ Public Class DocumentTests
                                              l.btnAdd.PerformClick()
                                              Dialogs.Answer("OK")
                                              l.btnSave.PerformClick()
+                                             ' The refused lease stays open with its riders.
+                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Pets"}))
+                                             Dialogs.Answer("No")
+                                             l.btnClose.PerformClick()
                                          End Sub)
                             docs.btnLeaseAdd.PerformClick()
                             Activate(docs)
                             Assert.That(docs.grdMaster.Rows.Count, [Is].EqualTo(0))
                         End Sub)
-        Assert.That(Dialogs.Messages, [Is].EqualTo({"Name cannot be empty"}))
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"Name cannot be empty", "Changes have been made. Save them?"}))
         Assert.That(LeaseMaster.load(), [Is].Empty)
+
+        ' A lease whose record has gone while it was open is not saved, and keeps its riders.
+        Dim master As New LeaseMaster("Two Year", "", 0, 1)
+        master.save()
+        Call New Leases(master.getId, 0, Documents.load()(1).getId).insert()
+        ManageDocuments(Sub(docs)
+                            Dialogs.Next(Sub(f)
+                                             Dim l As frmLeases = f
+                                             master.delete(CStr(master.getId))
+                                             Dialogs.Answer("OK")
+                                             l.btnSave.PerformClick()
+                                             Assert.That(l.Visible, [Is].True)
+                                             l.btnClose.PerformClick()
+                                         End Sub)
+                            ChooseRow(docs.grdMaster, 1, "Two Year")
+                            docs.btnLeaseEdit.PerformClick()
+                        End Sub)
+        Assert.That(Dialogs.Messages.Last, [Is].EqualTo("Could not save record"))
+        Assert.That(Leases.load(CStr(master.getId)).Length, [Is].EqualTo(1))
     End Sub
 
     <Test>
@@ -269,16 +302,37 @@ Public Class DocumentTests
                                              c.grdDocuments.Rows(0).Cells("Copies").Value = "x"
                                              c.grdDocuments.Rows(0).Cells("Copies").Value = 3
                                              c.grdDocuments.Rows(1).Cells("Copies").Value = 0
+                                             ' Cancel in the save question keeps the window and its edits.
+                                             c.Close()
+                                             Assert.That(c.Visible, [Is].True)
                                              c.cmdSave.PerformClick()
                                          End Sub)
                             Dialogs.Answer("OK")
                             Dialogs.Answer("OK")
+                            Dialogs.Answer("Cancel")
                             Dialogs.Answer("CLOSE")
                             ChooseRow(docs.grdMaster, 1, "Two Year")
                             docs.btnLeaseEdit.PerformClick()
                         End Sub)
-        Assert.That(Dialogs.Messages, [Is].EqualTo({"Only numbers in the range of 0 to 9 are permitted.", "Only numbers in the range of 0 to 9 are permitted."}))
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"Only numbers in the range of 0 to 9 are permitted.", "Only numbers in the range of 0 to 9 are permitted.", "Do you want to save your changes?"}))
         Assert.That(LeaseMaster.load(CStr(master.getId)).getCopies, [Is].EqualTo(3))
         Assert.That(Leases.load(CStr(master.getId))(0).getCopies, [Is].EqualTo(0))
+
+        ' A lease whose template is gone lists its riders alone, and a rider's count is the rider's.
+        Sql("UPDATE tblLeaseMaster SET TemplateId = 99;")
+        ManageDocuments(Sub(docs)
+                            Dialogs.Next(Sub(f) Dialogs.Click(f, "SET Number of Copies"))
+                            Dialogs.Next(Sub(f)
+                                             Dim c As frmCopies = f
+                                             Assert.That(names(c.grdDocuments, 1), [Is].EqualTo({"Pets"}))
+                                             c.grdDocuments.Rows(0).Cells("Copies").Value = 5
+                                             c.cmdSave.PerformClick()
+                                         End Sub)
+                            Dialogs.Answer("CLOSE")
+                            ChooseRow(docs.grdMaster, 1, "Two Year")
+                            docs.btnLeaseEdit.PerformClick()
+                        End Sub)
+        Assert.That(LeaseMaster.load(CStr(master.getId)).getCopies, [Is].EqualTo(3))
+        Assert.That(Leases.load(CStr(master.getId))(0).getCopies, [Is].EqualTo(5))
     End Sub
 End Class

@@ -101,4 +101,14 @@ Public Class EditTests
             Assert.That(pages, [Is].GreaterThan(2))
         End Using
     End Sub
+
+    <Test>
+    Public Sub FormatPageReturnsEmptyTextAsItIs()
+        ' Mono cannot measure for a printer (CreateMeasurementGraphics), so only text with nothing to lay out runs here.
+        Dim t As New Tasks With {.inText = ""}
+        Dim worker As New Threading.Thread(AddressOf t.formatPage) With {.IsBackground = True}
+        worker.Start()
+        Assert.That(worker.Join(30000), [Is].True, "formatPage returned")
+        Assert.That(t.retval, [Is].EqualTo(""))
+    End Sub
 End Class

@@ -120,4 +120,27 @@ Public Class ImageEditTests
         Assert.That(Dialogs.Messages, [Is].EqualTo({"Save your changes before exiting?", "Save your changes before exiting?"}))
         Assert.That(File.ReadAllLines(Path.Combine(Data, "Scan.fld")), [Is].EqualTo({"^apartment>,1,2"}))
     End Sub
+
+    <Test>
+    Public Sub LettersTypedInTheFieldBoxMoveNoFieldAndAMissingScanIsReported()
+        startWithScan()
+        editPage(Sub(e)
+                     Dim press As MethodInfo = GetType(Control).GetMethod("OnKeyPress", Hidden)
+                     press.Invoke(e.cmbFields, New Object() {New KeyPressEventArgs("a"c)})
+                     Dim apartment As Label = field(e, "^apartment>")
+                     Dim place As Point = apartment.Location
+                     hover(apartment)
+                     press.Invoke(e.cmbFields, New Object() {New KeyPressEventArgs("b"c)})
+                     Assert.That(apartment.Location, [Is].EqualTo(place))
+                     hover(e.Label1)
+                     e.cmdExit.PerformClick()
+                 End Sub)
+        File.Delete(Path.Combine(Data, "Scan.png"))
+        ManageDocuments(Sub(docs)
+                            docs.grdDocuments.Rows(0).Selected = True
+                            Dialogs.Answer("OK")
+                            docs.btnDocumentEditText.PerformClick()
+                        End Sub)
+        StringAssert.StartsWith("Error retrieving image file: ", Dialogs.Messages.Single())
+    End Sub
 End Class

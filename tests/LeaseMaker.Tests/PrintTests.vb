@@ -300,7 +300,14 @@ Public Class PrintTests
                          t.cmdClose.PerformClick()
                      End Sub)
         main.cmdPrint.PerformClick()
-        Assert.That(Dialogs.Messages, [Is].EqualTo({"You must enter a Name for Renter 1", "You must enter an Apartment", "You must enter a Monthly Regulated Rent", "You must enter a Monthly Rent to be Paid", "You must enter Security"}))
+        ' A building's standard lease that is gone is listed as not found, and is refused.
+        Call New BuildingLeases(Buildings.load()(0).getID, 99).save()
+        Activate(main)
+        Choose(main.lstBuildings, "Elm Court")
+        Choose(main.lstBuildingDocuments, "<NOT FOUND>")
+        Dialogs.Answer("OK")
+        main.cmdPrint.PerformClick()
+        Assert.That(Dialogs.Messages, [Is].EqualTo({"You must enter a Name for Renter 1", "You must enter an Apartment", "You must enter a Monthly Regulated Rent", "You must enter a Monthly Rent to be Paid", "You must enter Security", "Cannot load lease data."}))
         Assert.That(Printed(0), [Is].Empty)
     End Sub
 
@@ -330,7 +337,9 @@ Public Class PrintTests
             g.FillRectangle(Brushes.Black, 60, 90, 20, 30)
             b.Save(Path.Combine(Data, "Scan.png"), Imaging.ImageFormat.Png)
         End Using
-        File.WriteAllLines(Path.Combine(Data, "Scan.fld"), {"^apartment>,1,1", "^renter:2>,1,2", "^renter:>,4,4", "^buildingName>,1,10"})
+        ' A field naming another form by its id loads that form with no error.
+        Dim note As Integer = Document("C", "Note", "Note")
+        File.WriteAllLines(Path.Combine(Data, "Scan.fld"), {"^apartment>,1,1", "^renter:2>,1,2", "^renter:>,4,4", "^buildingName>,1,10", note & ":Note,5,5"})
         Activate(main)
         Choose(main.lstBuildings, "Elm Court")
         Choose(main.lstLeases, "Scan")

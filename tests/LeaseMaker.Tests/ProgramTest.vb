@@ -18,18 +18,25 @@ Public MustInherit Class ProgramTest
         Data = Path.Combine(Path.GetTempPath(), "lm-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Data)
         File.Copy(Path.Combine(Here, "Documents", "InsertFields.dat"), Path.Combine(Data, "InsertFields.dat"))
-        Dim info As New ProcessStartInfo("sqlite3", """" & Path.Combine(Data, "LeaseLetters.mdb") & """")
-        info.UseShellExecute = False
-        info.RedirectStandardInput = True
-        Using p As Process = Process.Start(info)
-            p.StandardInput.Write(File.ReadAllText(Path.Combine(Here, "LeaseLetters.sql")))
-            p.StandardInput.Close()
-            p.WaitForExit()
-        End Using
+        Sql(File.ReadAllText(Path.Combine(Here, "LeaseLetters.sql")))
         Dim key As RegistryKey = Registry.CurrentUser.CreateSubKey("SOFTWARE\DORLELIA\LeaseMaker\Options")
         oldLocation = key.GetValue("DataLocation")
         key.SetValue("DataLocation", Data)
         Dialogs.Start()
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL on the test's database, as another program working on it would.
+    ''' </summary>
+    Protected Sub Sql(ByVal text As String)
+        Dim info As New ProcessStartInfo("sqlite3", """" & Path.Combine(Data, "LeaseLetters.mdb") & """")
+        info.UseShellExecute = False
+        info.RedirectStandardInput = True
+        Using p As Process = Process.Start(info)
+            p.StandardInput.Write(text)
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
     End Sub
 
     <TearDown>

@@ -168,7 +168,10 @@ Public Class SavedRenterTests
                          t.cmdAdd.PerformClick()
                          Dim added() As String = t.tabRenter.TabPages.Cast(Of TabPage).Select(Function(p) p.Text).ToArray()
                          Dialogs.Answer("LOAD")
-                         Dialogs.Answer("CONTINUE")
+                         Dialogs.Next(Sub(selector)
+                                          Activate(selector)
+                                          Dialogs.Click(selector, "CONTINUE")
+                                      End Sub)
                          t.cmdLoad.PerformClick()
                          Assert.That({t.txtName.Text, t.txtApartment.Text, t.tabRenter.TabCount.ToString}, [Is].EqualTo({"Ann Smith", "4B", "2"}))
                          ' The tabs read as ADD numbers them, after LOAD and after REMOVE.
@@ -182,6 +185,24 @@ Public Class SavedRenterTests
                      End Sub)
         chooseLease(main)
         main.cmdPrint.PerformClick()
+    End Sub
+
+    <Test>
+    Public Sub ARenterWhoseBuildingIsGoneIsListedWithoutOne()
+        Dim main As frmMain = prepare()
+        save(main, "Ann Smith", "Cy Young", "Di Lane")
+        ' Copies of the three whose building is gone, listed among them.
+        For Each saved As String In savedFiles()
+            Dim gone As clsTenant = clsTenant.deSerialize(saved)
+            GetType(clsTenant).GetField("buildingId", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(gone, b.getID + 1)
+            gone.serialize()
+        Next
+        Dim goneFiles() As String = savedFiles().Skip(3).ToArray()
+        Dialogs.Next(Sub(f)
+                         Assert.That(rows(f).Where(Function(r) goneFiles.Contains(r.Split("|"c)(2))).Select(Function(r) r.Split("|"c)(1)), [Is].EqualTo({"", "", ""}))
+                         Dialogs.Click(f, "CANCEL")
+                     End Sub)
+        main.cmdLoad.PerformClick()
     End Sub
 
     <Test>

@@ -64,6 +64,24 @@ Public Class StartTests
     End Sub
 
     <Test>
+    Public Sub RecordsWithEmptyColumnsLoadWholeAndMissingOnesLoadAsNothing()
+        Start()
+        Sql("INSERT INTO tblBuildings (Name, City, OwnerName) VALUES ('Elm Court', 'Springfield', 'Owner Co');" &
+            "INSERT INTO tblDocuments (Type, Name, length) VALUES ('R', 'Pets', 11);" &
+            "INSERT INTO tblLeaseMaster (Name, TemplateId, copies) VALUES ('Two Year', 7, 2);")
+        Dim b As Buildings = Buildings.load(Buildings.load()(0).getID)
+        Assert.That({b.getName, b.getAddress2, b.getCity, b.getOwneName}, [Is].EqualTo({"Elm Court", "", "Springfield", "Owner Co"}))
+        Dim d As Documents = Documents.load(CStr(Documents.load()(0).getId))
+        Assert.That({d.getName, d.getDescription, d.getExtension}, [Is].EqualTo({"Pets", "", ""}))
+        Dim m As LeaseMaster = LeaseMaster.loadByName("Two Year")
+        Assert.That({m.getDescription, CStr(m.getTemplateId), CStr(m.getCopies)}, [Is].EqualTo({"", "7", "2"}))
+
+        Assert.That(Buildings.load(b.getID + 1), [Is].Null)
+        Assert.That(LeaseMaster.load(CStr(m.getId + 1)), [Is].Null)
+        Assert.That(LeaseMaster.loadByName("One Year"), [Is].Null)
+    End Sub
+
+    <Test>
     Public Sub SetDataLocationIsKeptForTheNextStart()
         Dim other As String = Path.Combine(Data, "other")
         Directory.CreateDirectory(other)
