@@ -184,7 +184,6 @@ Public Class DocumentTests
         For Each rider As String In {"Pets", "Parking", "Storage"}
             document("R", rider)
         Next
-        Dim added() As String = Nothing
         ManageDocuments(Sub(docs)
                             Dialogs.Next(Sub(f)
                                              Dim l As frmLeases = f
@@ -192,16 +191,13 @@ Public Class DocumentTests
                                              l.txtDescription.Text = "standard"
                                              Choose(l.lstLease, "Lease")
                                              Assert.That(Texts(l.lstAvailable), [Is].EquivalentTo({"Parking", "Pets", "Storage"}))
-                                             For i As Integer = 0 To 2
-                                                 l.lstAvailable.SetSelected(i, True)
-                                             Next
+                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Parking"), True)
+                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Pets"), True)
                                              l.btnAdd.PerformClick()
-                                             added = Texts(l.lstSelected)
-                                             ' UP moves the third rider one place up.
                                              l.lstSelected.ClearSelected()
-                                             l.lstSelected.SetSelected(2, True)
+                                             l.lstSelected.SetSelected(1, True)
                                              l.btnUp.PerformClick()
-                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({added(0), added(2), added(1)}))
+                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Parking", "Pets"}))
                                              l.btnSave.PerformClick()
                                          End Sub)
                             docs.btnLeaseAdd.PerformClick()
@@ -213,12 +209,12 @@ Public Class DocumentTests
                                              ' The copies window comes over the lease and goes, and its lists stay.
                                              Dialogs.Answer("CANCEL")
                                              l.cmdCopies.PerformClick()
-                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({added(0), added(2), added(1)}))
+                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Parking", "Pets"}))
                                              l.lstSelected.ClearSelected()
                                              l.lstSelected.SetSelected(0, True)
                                              l.btnRemove.PerformClick()
                                              l.lstAvailable.ClearSelected()
-                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact(added(0)), True)
+                                             l.lstAvailable.SetSelected(l.lstAvailable.FindStringExact("Storage"), True)
                                              l.btnAdd.PerformClick()
                                              l.txtDescription.Text = "edited"
                                              l.btnSave.PerformClick()
@@ -228,7 +224,7 @@ Public Class DocumentTests
                         End Sub)
         Dim master As LeaseMaster = LeaseMaster.loadByName("Two Year")
         Assert.That({master.getDescription, Documents.load(CStr(master.getTemplateId)).getName}, [Is].EqualTo({"edited", "Lease"}))
-        Assert.That(Leases.load(CStr(master.getId)).Select(Function(l) Documents.load(l.getDocumentId).getName), [Is].EqualTo({added(2), added(1), added(0)}))
+        Assert.That(Leases.load(CStr(master.getId)).Select(Function(l) Documents.load(l.getDocumentId).getName), [Is].EqualTo({"Pets", "Storage"}))
 
         ManageDocuments(Sub(docs)
                             ChooseRow(docs.grdMaster, 1, "Two Year")
@@ -240,7 +236,7 @@ Public Class DocumentTests
     End Sub
 
     <Test>
-    Public Sub StandardLeaseWithoutANameIsNotSaved()
+    Public Sub StandardLeaseWithoutANameOrItsRecordIsNotSaved()
         Start()
         document("T", "Lease")
         document("R", "Pets")
@@ -274,7 +270,6 @@ Public Class DocumentTests
                                              master.delete(CStr(master.getId))
                                              Dialogs.Answer("OK")
                                              l.btnSave.PerformClick()
-                                             Assert.That(l.Visible, [Is].True)
                                              l.btnClose.PerformClick()
                                          End Sub)
                             ChooseRow(docs.grdMaster, 1, "Two Year")

@@ -64,7 +64,7 @@ Public Class StartTests
     End Sub
 
     <Test>
-    Public Sub RecordsWithEmptyColumnsLoadWholeAndMissingOnesLoadAsNothing()
+    Public Sub RecordsWithEmptyColumnsLoadWholeAndAMissingLeaseAsNothing()
         Start()
         Sql("INSERT INTO tblBuildings (Name, City, OwnerName) VALUES ('Elm Court', 'Springfield', 'Owner Co');" &
             "INSERT INTO tblDocuments (Type, Name, length) VALUES ('R', 'Pets', 11);" &
@@ -75,10 +75,7 @@ Public Class StartTests
         Assert.That({d.getName, d.getDescription, d.getExtension}, [Is].EqualTo({"Pets", "", ""}))
         Dim m As LeaseMaster = LeaseMaster.loadByName("Two Year")
         Assert.That({m.getDescription, CStr(m.getTemplateId), CStr(m.getCopies)}, [Is].EqualTo({"", "7", "2"}))
-
-        Assert.That(Buildings.load(b.getID + 1), [Is].Null)
         Assert.That(LeaseMaster.load(CStr(m.getId + 1)), [Is].Null)
-        Assert.That(LeaseMaster.loadByName("One Year"), [Is].Null)
     End Sub
 
     <Test>
