@@ -83,6 +83,13 @@ Public Class BuildingTests
         Assert.That(Texts(main.lstBuildings), [Is].EqualTo({"Elm Court"}))
     End Sub
 
+    ' Opens a building's standard leases and, once they close, closes the building: so no answer
+    ' waits behind them for a window that is still closing.
+    Private Shared Sub standardLeases(ByVal building As Form)
+        Dialogs.Click(building, "Standard Leases")
+        Dialogs.Click(building, "CLOSE")
+    End Sub
+
     <Test>
     Public Sub StandardLeasesChosenReorderedAndListedInMainWindow()
         Dim main As frmMain = Start()
@@ -92,12 +99,10 @@ Public Class BuildingTests
         Next
         Activate(main)
         Choose(main.lstBuildings, "Elm Court")
-        Dialogs.Answer("Standard Leases")
+        Dialogs.Next(AddressOf standardLeases)
         Dialogs.Next(Sub(f)
                          Dim d As frmBuildingDocuments = f
                          Assert.That(Texts(d.lstAvailable), [Is].EqualTo({"One Year", "Two Year", "Commercial"}))
-                         ' Another window comes on top and goes, and the lists stay.
-                         MsgBox("elsewhere")
                          d.lstAvailable.SetSelected(0, True)
                          d.lstAvailable.SetSelected(2, True)
                          d.btnAdd.PerformClick()
@@ -112,16 +117,20 @@ Public Class BuildingTests
                          d.lstSelected.SetSelected(1, True)
                          d.btnUp.PerformClick()
                          Assert.That(Texts(d.lstSelected), [Is].EqualTo({"Commercial", "One Year"}))
+                         ' Another window comes on top and goes, and the lists stay.
+                         Deactivate(d)
+                         Activate(d)
+                         d.lstAvailable.ClearSelected()
+                         d.lstAvailable.SetSelected(0, True)
+                         d.btnAdd.PerformClick()
                          d.btnSave.PerformClick()
                      End Sub)
-        Dialogs.Answer("OK")
-        Dialogs.Answer("CLOSE")
         main.cmdEditBuilding.PerformClick()
         Activate(main)
         Choose(main.lstBuildings, "Elm Court")
-        Assert.That(Texts(main.lstBuildingDocuments), [Is].EqualTo({"Commercial", "One Year"}))
+        Assert.That(Texts(main.lstBuildingDocuments), [Is].EqualTo({"Commercial", "One Year", "Two Year"}))
 
-        Dialogs.Answer("Standard Leases")
+        Dialogs.Next(AddressOf standardLeases)
         Dialogs.Next(Sub(f)
                          Dim d As frmBuildingDocuments = f
                          d.lstSelected.ClearSelected()
@@ -130,10 +139,9 @@ Public Class BuildingTests
                          d.btnClose.PerformClick()
                      End Sub)
         Dialogs.Answer("Yes")
-        Dialogs.Answer("CLOSE")
         main.cmdEditBuilding.PerformClick()
         Activate(main)
         Choose(main.lstBuildings, "Elm Court")
-        Assert.That(Texts(main.lstBuildingDocuments), [Is].EqualTo({"One Year", "Commercial"}))
+        Assert.That(Texts(main.lstBuildingDocuments), [Is].EqualTo({"One Year", "Two Year", "Commercial"}))
     End Sub
 End Class

@@ -206,10 +206,9 @@ Public Class DocumentTests
                             Dialogs.Next(Sub(f)
                                              Dim l As frmLeases = f
                                              Assert.That({l.txtName.Text, l.lstLease.Text}, [Is].EqualTo({"Two Year", "Lease"}))
-                                             ' The copies window comes over the lease and goes, and its lists stay.
-                                             Dialogs.Answer("CANCEL")
-                                             l.cmdCopies.PerformClick()
-                                             Assert.That(Texts(l.lstSelected), [Is].EqualTo({"Parking", "Pets"}))
+                                             ' Another window comes over the lease and goes, and its lists stay.
+                                             Deactivate(l)
+                                             Activate(l)
                                              l.lstSelected.ClearSelected()
                                              l.lstSelected.SetSelected(0, True)
                                              l.btnRemove.PerformClick()

@@ -79,6 +79,14 @@ Public MustInherit Class ProgramTest
     End Sub
 
     ''' <summary>
+    ''' Raises a form's Deactivate event, as the window manager does when another window comes to
+    ''' the top.
+    ''' </summary>
+    Protected Shared Sub Deactivate(ByVal f As Form)
+        GetType(Form).GetMethod("OnDeactivate", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
     ''' Does work in a message loop, as LeaseMaker.exe runs its main window, and fails if the loop
     ''' ends of itself, as the program would.
     ''' </summary>
