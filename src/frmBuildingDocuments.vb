@@ -5,12 +5,12 @@ Public Class frmBuildingDocuments
 
     Public curBuildingId As Integer
 
-    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
+    Private Sub frmBuildingDocuments_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         Me.leaseItems.Clear()
         selectedItems.Clear()
     End Sub
 
-    Private Sub frmLeases_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmBuildingDocuments_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim leases As LeaseMaster() = LeaseMaster.load()
         Dim i As Short
 

@@ -9,7 +9,7 @@ Public Class frmCopies
     Private loading As Boolean = True
     Private dirty As Boolean = False
 
-    Private Sub frmCopies_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmCopies_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dirty Then
             ' Closing the form by other means with unsaved edits goes through the same save
             ' prompt, and its Cancel keeps the form open.
@@ -125,7 +125,7 @@ Public Class frmCopies
                 End If
             Next
 
-            ' Cleared before closing so FormClosed does not prompt again.
+            ' Cleared before closing so FormClosing does not prompt again.
             dirty = False
         End If
 
@@ -141,7 +141,7 @@ Public Class frmCopies
                 Case MsgBoxResult.Cancel
                     Exit Sub
                 Case MsgBoxResult.No
-                    ' Cleared so the FormClosed handler does not prompt a second time.
+                    ' Cleared so the FormClosing handler does not prompt a second time.
                     dirty = False
             End Select
         End If

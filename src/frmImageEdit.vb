@@ -34,7 +34,7 @@ Public Class frmImageEdit
 
 #Region "Events"
     ' startup routine
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmImageEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' grab scanned document from database
         Dim doc As Documents = Documents.load(Str(curDocId))
         ' An unknown document closes the form before any image or field file is touched.
@@ -154,7 +154,7 @@ Public Class frmImageEdit
         Me.Location = New Point(rect.Left, rect.Top)
         Me.Size = New Size(rect.Width, rect.Height)
     End Sub
-    Private Sub Form1_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub frmImageEdit_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' NOTE: resize cannot happen on the load
         If loading Then
             Exit Sub
@@ -297,11 +297,11 @@ Public Class frmImageEdit
 
         lblCurrent.Select()
     End Sub
-    Private Sub CheckLayout_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragEnter
+    Private Sub pnlDocument_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragEnter
         ' Without an effect here, the panel refuses the drop even though AllowDrop is set.
         e.Effect = DragDropEffects.Move
     End Sub
-    Private Sub CheckLayout_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragDrop
+    Private Sub pnlDocument_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragDrop
         Dim pnl As Panel = sender
         currentPositions()
         ' Labels are children of the form, not the panel. Panel client coordinates only line up
@@ -315,7 +315,7 @@ Public Class frmImageEdit
         currentPositions()
         dirty = True
     End Sub
-    Private Sub pnlCheckLayout_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragOver
+    Private Sub pnlDocument_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragOver
         Dim pnl As Panel = sender
         Dim p As Point = pnl.PointToClient(New Point(e.X, e.Y))
 

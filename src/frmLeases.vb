@@ -8,7 +8,7 @@ Public Class frmLeases
 
     Public curLeaseId As Integer
 
-    Private Sub frmLeases_Deactivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
+    Private Sub frmLeases_FormClosed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.FormClosed
         leaseItems.Clear()
         selectedItems.Clear()
         templateItems.Clear()
