@@ -324,7 +324,7 @@ Public Class Buildings
         Return Me.Contact
     End Function
 
-    Public Function getOwneName() As String
+    Public Function getOwnerName() As String
         Return Me.OwnerName
     End Function
 

@@ -101,7 +101,7 @@ Public Class clsTenant
                     Case "buildingcity" : Return b.getCity
                     Case "buildingstate" : Return b.getState
                     Case "buildingzip" : Return b.getZip
-                    Case "ownername" : Return b.getOwneName
+                    Case "ownername" : Return b.getOwnerName
                     Case "owneraddress1" : Return b.getOwnerAddress1
                     Case "owneraddress2" : Return b.getOwnerAddress2
                     Case "owneraddress3" : Return b.getOwnerAddress3

@@ -19,7 +19,7 @@ Public Class frmBuilding
             txtTelephone.Text = b.getTelephone
             txtFax.Text = b.getFax
             txtContact.Text = b.getContact
-            txtOwnerName.Text = b.getOwneName
+            txtOwnerName.Text = b.getOwnerName
             txtOwnerAddress1.Text = b.getOwnerAddress1
             txtOwnerAddress2.Text = b.getOwnerAddress2
             txtOwnerAddress3.Text = b.getOwnerAddress3

@@ -280,7 +280,7 @@ Public Class frmTenant
         line += 1
         e.Graphics.DrawString("Owner/Building", underlineFont, Brushes.Black, [char], line * fontHt)
         line += 1
-        e.Graphics.DrawString("Owner Name:    " & printBuilding.getOwneName, printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Owner Name:    " & printBuilding.getOwnerName, printFont, Brushes.Black, [char], line * fontHt)
         line += 1
         e.Graphics.DrawString("Building:      " & printBuilding.getName, printFont, Brushes.Black, [char], line * fontHt)
         line += 1

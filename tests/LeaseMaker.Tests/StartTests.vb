@@ -35,7 +35,7 @@ Public Class StartTests
         b.setCity("Salem")
         Assert.That(b.save(), [Is].True)
         b = Buildings.load(b.getID)
-        Assert.That({b.getName, b.getCity, b.getTelephone, b.getOwneName, b.getOwnerBank}, [Is].EqualTo({"Elm Court", "Salem", "555-0100", "Owner Co", "First Bank"}))
+        Assert.That({b.getName, b.getCity, b.getTelephone, b.getOwnerName, b.getOwnerBank}, [Is].EqualTo({"Elm Court", "Salem", "555-0100", "Owner Co", "First Bank"}))
 
         Dim d As New Documents("R", "Pets", "pet rider", "")
         Assert.That(d.save(), [Is].True)
@@ -70,7 +70,7 @@ Public Class StartTests
             "INSERT INTO tblDocuments (Type, Name, length) VALUES ('R', 'Pets', 11);" &
             "INSERT INTO tblLeaseMaster (Name, TemplateId, copies) VALUES ('Two Year', 7, 2);")
         Dim b As Buildings = Buildings.load(Buildings.load()(0).getID)
-        Assert.That({b.getName, b.getAddress2, b.getCity, b.getOwneName}, [Is].EqualTo({"Elm Court", "", "Springfield", "Owner Co"}))
+        Assert.That({b.getName, b.getAddress2, b.getCity, b.getOwnerName}, [Is].EqualTo({"Elm Court", "", "Springfield", "Owner Co"}))
         Dim d As Documents = Documents.load(CStr(Documents.load()(0).getId))
         Assert.That({d.getName, d.getDescription, d.getExtension}, [Is].EqualTo({"Pets", "", ""}))
         Dim m As LeaseMaster = LeaseMaster.loadByName("Two Year")
