@@ -22,13 +22,13 @@ Public Class frmImageEdit
     ''' </summary>
     Private loading As Boolean = True
     Private dirty As Boolean = False
-    Private labelCurrent As Label
+    Private hoveredField As Label
     Private h As Integer
     Private w As Integer
     Private fields As New ArrayList
 
 
-    Dim lblCurrent As Label
+    Dim draggedField As Label
 
 #End Region
 
@@ -203,8 +203,8 @@ Public Class frmImageEdit
 
     End Sub
     Private Sub cmbFields_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbFields.KeyPress
-        If IsNothing(labelCurrent) Then Exit Sub
-        With (labelCurrent)
+        If IsNothing(hoveredField) Then Exit Sub
+        With (hoveredField)
             Select Case AscW(e.KeyChar)
                 Case 40
                     .Top += 1
@@ -281,21 +281,21 @@ Public Class frmImageEdit
 
     End Sub
     Private Sub lbl_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        lblCurrent = sender
+        draggedField = sender
         ' Right-click returns so the context menu can open instead of a drag starting.
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Exit Sub
         End If
 
 
-        ' DoDragDrop blocks until the drop ends. The panel's DragDrop handler moves lblCurrent
+        ' DoDragDrop blocks until the drop ends. The panel's DragDrop handler moves draggedField
         ' during this call.
-        lblCurrent.DoDragDrop(lblCurrent, DragDropEffects.Move)
+        draggedField.DoDragDrop(draggedField, DragDropEffects.Move)
 
         ' save the current position
-        lblCurrent.Tag = "LeaseMakerField:" & Format((lblCurrent.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((lblCurrent.Top / pnlDocument.Height * Main.formHeight), "00.000")
+        draggedField.Tag = "LeaseMakerField:" & Format((draggedField.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((draggedField.Top / pnlDocument.Height * Main.formHeight), "00.000")
 
-        lblCurrent.Select()
+        draggedField.Select()
     End Sub
     Private Sub pnlDocument_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles pnlDocument.DragEnter
         ' Without an effect here, the panel refuses the drop even though AllowDrop is set.
@@ -306,11 +306,11 @@ Public Class frmImageEdit
         currentPositions()
         ' Labels are children of the form, not the panel. Panel client coordinates only line up
         ' with the form because the panel sits at (0,0).
-        lblCurrent.Location = pnl.PointToClient(New Point(e.X, e.Y))
-        lblCurrent.Refresh()
+        draggedField.Location = pnl.PointToClient(New Point(e.X, e.Y))
+        draggedField.Refresh()
 
         ' save the current position
-        lblCurrent.Tag = "LeaseMakerField:" & Format((lblCurrent.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((lblCurrent.Top / pnlDocument.Height * Main.formHeight), "00.000")
+        draggedField.Tag = "LeaseMakerField:" & Format((draggedField.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((draggedField.Top / pnlDocument.Height * Main.formHeight), "00.000")
 
         currentPositions()
         dirty = True
@@ -324,15 +324,15 @@ Public Class frmImageEdit
         lblLocation.Refresh()
 
         ' save the current position
-        lblCurrent.Tag = "LeaseMakerField:" & Format((lblCurrent.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((lblCurrent.Top / pnlDocument.Height * Main.formHeight), "00.000")
+        draggedField.Tag = "LeaseMakerField:" & Format((draggedField.Left / pnlDocument.Width * Main.formWidth), "00.000") & "/" & Format((draggedField.Top / pnlDocument.Height * Main.formHeight), "00.000")
 
         e.Effect = DragDropEffects.Move
     End Sub
     Private Sub lbl_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim lbl As Label = sender
-        ' Arrow-key nudges and the context-menu Delete both act on labelCurrent, so hovering
+        ' Arrow-key nudges and the context-menu Delete both act on hoveredField, so hovering
         ' decides which field they affect.
-        labelCurrent = lbl
+        hoveredField = lbl
         lblLocation.Text = Format((lbl.Left / pnlDocument.Width * Main.formWidth), "#0.000") & ", " & Format((lbl.Top / pnlDocument.Height * Main.formHeight), "#0.000") & " (" & lbl.Text & ")"
 
         lblLocation.Refresh()
@@ -413,9 +413,9 @@ Public Class frmImageEdit
 
     Private Sub Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delete.Click
         ' Clearing the Tag means no marker scan treats this label as a field again.
-        labelCurrent.Tag = ""
-        Me.Controls.Remove(labelCurrent)
-        labelCurrent.Dispose()
+        hoveredField.Tag = ""
+        Me.Controls.Remove(hoveredField)
+        hoveredField.Dispose()
         dirty = True
     End Sub
     Private Sub Label1_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label1.MouseEnter
@@ -426,7 +426,7 @@ Public Class frmImageEdit
     End Sub
 
     Private Sub Label1_PreviewKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles Label1.PreviewKeyDown
-        With (labelCurrent)
+        With (hoveredField)
             Select Case e.KeyData
                 Case Keys.Down
                     .Top += 1

@@ -66,7 +66,7 @@ Public Class ImageEditTests
                      Assert.That(apartment.Left, [Is].EqualTo(left + 1))
 
                      Dim building As Label = field(e, "^buildingName>")
-                     e.GetType().GetField("lblCurrent", Hidden).SetValue(e, building)
+                     e.GetType().GetField("draggedField", Hidden).SetValue(e, building)
                      Dim target As Point = e.pnlDocument.PointToScreen(New Point(200, 300))
                      GetType(Control).GetMethod("OnDragDrop", Hidden).Invoke(e.pnlDocument, New Object() {New DragEventArgs(Nothing, 0, target.X, target.Y, DragDropEffects.Move, DragDropEffects.Move)})
                      Assert.That(building.Location, [Is].EqualTo(New Point(200, 300)))
