@@ -6,8 +6,8 @@ Imports System.Drawing.Printing
 Public Class frmTenant
     Dim bldItems As New ArrayList  'holds building items from database
     Dim renter() As clsRenter
-    Dim ec() As String  'holds required entry control names  
-    Dim r As Short = 1  'number of renters
+    Dim requiredNames() As String  'holds required entry control names  
+    Dim renterCount As Short = 1  'number of renters
     ''' <summary>
     ''' When True, Load opens the saved-lease picker at once, and the form closes if nothing comes
     ''' back.
@@ -35,8 +35,8 @@ Public Class frmTenant
         ' names mark the required fields on every renter tab.
         For Each con In Me.tabRenter.TabPages.Item(0).Controls  ' we need control names of entries
             If CStr(con.Tag) = "*" Then
-                ReDim Preserve ec(cnt)
-                ec(cnt) = con.Name
+                ReDim Preserve requiredNames(cnt)
+                requiredNames(cnt) = con.Name
                 cnt += 1
             End If
         Next
@@ -53,11 +53,11 @@ Public Class frmTenant
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-        r += 1
+        renterCount += 1
         Dim con As Control
         Dim type As Type
         Dim tab As TabPage = Me.tabRenter.TabPages.Item(0)
-        Dim tb As New TabPage("Renter " & Str(r))
+        Dim tb As New TabPage("Renter " & Str(renterCount))
         tb.BackColor = tab.BackColor
         tb.Bounds = tab.Bounds
         tb.ClientSize = tab.ClientSize
@@ -128,7 +128,7 @@ Public Class frmTenant
             For i = 0 To Me.tabRenter.TabPages.Count - 1
                 Me.tabRenter.TabPages.Item(i).Text = "Renter " & Str(i + 1)
             Next
-            r = Me.tabRenter.TabPages.Count
+            renterCount = Me.tabRenter.TabPages.Count
         End If
     End Sub
 
@@ -146,9 +146,9 @@ Public Class frmTenant
         Dim tabCnt As Short = Me.tabRenter.TabPages.Count
         For i = 0 To tabCnt - 1  'check user entries
             For j = 0 To Me.tabRenter.TabPages.Item(i).Controls.Count - 1
-                ' ec comes from Load and must hold at least one name, or UBound fails.
-                For k = 0 To UBound(ec)
-                    If Me.tabRenter.TabPages.Item(i).Controls(j).Name = ec(k) AndAlso Trim(Me.tabRenter.TabPages.Item(i).Controls(j).Text) = "" Then
+                ' requiredNames comes from Load and must hold at least one name, or UBound fails.
+                For k = 0 To UBound(requiredNames)
+                    If Me.tabRenter.TabPages.Item(i).Controls(j).Name = requiredNames(k) AndAlso Trim(Me.tabRenter.TabPages.Item(i).Controls(j).Text) = "" Then
                         ' Mid(..., 4) drops the "txt" prefix, e.g. "txtCity" gives "City".
                         MsgBox("You must enter a " & Mid(Me.tabRenter.TabPages.Item(i).Controls(j).Name, 4) & " for Renter " & CStr(i + 1))
                         Exit Sub
@@ -261,79 +261,79 @@ Public Class frmTenant
         Dim fontHt% = printFont.Height  ' font Ht in pts
         Dim line% = 2  'Line will be number of lines from top - will increment thru doc
         ' 12 pt * 3 = 36 page units of indent; nested lines use twice that, 72.
-        Dim [char] As Integer = printFont.SizeInPoints * 3 'This variable is used to indent lines from left margin - leaves room for holes
+        Dim indent As Integer = printFont.SizeInPoints * 3 'This variable is used to indent lines from left margin - leaves room for holes
         Dim boldFont As System.Drawing.Font = New System.Drawing.Font("Times New Roman", 12, FontStyle.Bold)
         Dim underlineFont As System.Drawing.Font = New Font("Courier New", 12, FontStyle.Underline)
-        e.Graphics.DrawString("LeaseMaker Proof Sheet", boldFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("LeaseMaker Proof Sheet", boldFont, Brushes.Black, indent, line * fontHt)
         line += 2
-        e.Graphics.DrawString("Documents", underlineFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Documents", underlineFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Lease:     " & printDocument.getName, printFont, Brushes.Black, [char] * 2, line * fontHt)
+        e.Graphics.DrawString("Lease:     " & printDocument.getName, printFont, Brushes.Black, indent * 2, line * fontHt)
         line += 1
         Dim i As Short
         If Not IsNothing(printRiders) AndAlso printRiders.Length > 0 Then
             For i = 0 To printRiders.Length - 1
-                e.Graphics.DrawString("Rider #" & Format(i + 1, "00") & ": " & printRiders(i).getName, printFont, Brushes.Black, [char] * 2, line * fontHt)
+                e.Graphics.DrawString("Rider #" & Format(i + 1, "00") & ": " & printRiders(i).getName, printFont, Brushes.Black, indent * 2, line * fontHt)
                 line += 1
             Next
         End If
         line += 1
-        e.Graphics.DrawString("Owner/Building", underlineFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Owner/Building", underlineFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Owner Name:    " & printBuilding.getOwnerName, printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Owner Name:    " & printBuilding.getOwnerName, printFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Building:      " & printBuilding.getName, printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Building:      " & printBuilding.getName, printFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Apartment:     " & printClass.getApartment, printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Apartment:     " & printClass.getApartment, printFont, Brushes.Black, indent, line * fontHt)
         line += 1
         If Trim(printClass.getPriorApartment) <> "" Then
-            e.Graphics.DrawString("Prior Apt:     " & printClass.getPriorApartment, printFont, Brushes.Black, [char], line * fontHt)
+            e.Graphics.DrawString("Prior Apt:     " & printClass.getPriorApartment, printFont, Brushes.Black, indent, line * fontHt)
             line += 1
         End If
         line += 1
-        e.Graphics.DrawString("Term:          " & printClass.getTerm, printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Term:          " & printClass.getTerm, printFont, Brushes.Black, indent, line * fontHt)
         line += 1
         ' #12:00:00 AM# is the Date default, midnight on 1 Jan of year 1, so an unset start or end
         ' prints blank.
-        e.Graphics.DrawString("Lease Start:   " & IIf(printClass.getLeaseStart() <= #12:00:00 AM#, "", Format(printClass.getLeaseStart(), "SHORT DATE")), printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Lease Start:   " & IIf(printClass.getLeaseStart() <= #12:00:00 AM#, "", Format(printClass.getLeaseStart(), "SHORT DATE")), printFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Lease End:     " & IIf(printClass.getLeaseEnd() <= #12:00:00 AM#, "", Format(printClass.getLeaseEnd(), "SHORT DATE")), printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Lease End:     " & IIf(printClass.getLeaseEnd() <= #12:00:00 AM#, "", Format(printClass.getLeaseEnd(), "SHORT DATE")), printFont, Brushes.Black, indent, line * fontHt)
         line += 1
         ' "###,###.00" groups thousands and shows no leading zero, e.g. 1250.5 gives "1,250.50"
         ' and 0.5 gives ".50".
-        e.Graphics.DrawString("Regulated Rent: " & Format(printClass.getLegalRent(), "###,###.00"), printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Regulated Rent: " & Format(printClass.getLegalRent(), "###,###.00"), printFont, Brushes.Black, indent, line * fontHt)
         line += 1
-        e.Graphics.DrawString("Rent to Pay:    " & Format(printClass.getPaidRent(), "###,###.00"), printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Rent to Pay:    " & Format(printClass.getPaidRent(), "###,###.00"), printFont, Brushes.Black, indent, line * fontHt)
         line += 1
         If printClass.getPromptPayDisc > 0 Then
-            e.Graphics.DrawString("PromptPayDisc:  " & Format(printClass.getPromptPayDisc(), "###,###.00"), printFont, Brushes.Black, [char], line * fontHt)
+            e.Graphics.DrawString("PromptPayDisc:  " & Format(printClass.getPromptPayDisc(), "###,###.00"), printFont, Brushes.Black, indent, line * fontHt)
             line += 1
         End If
-        e.Graphics.DrawString("Security:       " & Format(printClass.getSecurity(), "###,###.00"), printFont, Brushes.Black, [char], line * fontHt)
+        e.Graphics.DrawString("Security:       " & Format(printClass.getSecurity(), "###,###.00"), printFont, Brushes.Black, indent, line * fontHt)
         line += 1
         If printClass.getPriorSecurity > 0 Then
-            e.Graphics.DrawString("Prior Security: " & Format(printClass.getPriorSecurity(), "###,###.00"), printFont, Brushes.Black, [char], line * fontHt)
+            e.Graphics.DrawString("Prior Security: " & Format(printClass.getPriorSecurity(), "###,###.00"), printFont, Brushes.Black, indent, line * fontHt)
             line += 1
         End If
         line += 1
         For i = 0 To printClass.getNumberRenters - 1
             ' & binds looser than +, so i + 1 is added before it is joined to the text.
-            e.Graphics.DrawString("Renter # " & i + 1, underlineFont, Brushes.Black, [char], line * fontHt)
+            e.Graphics.DrawString("Renter # " & i + 1, underlineFont, Brushes.Black, indent, line * fontHt)
             line += 1
-            e.Graphics.DrawString("Name:    " & printClass.getRenter(i).getName(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+            e.Graphics.DrawString("Name:    " & printClass.getRenter(i).getName(), printFont, Brushes.Black, indent * 2, line * fontHt)
             line += 1
-            e.Graphics.DrawString("Address: " & printClass.getRenter(i).getAddress1(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+            e.Graphics.DrawString("Address: " & printClass.getRenter(i).getAddress1(), printFont, Brushes.Black, indent * 2, line * fontHt)
             line += 1
             If Trim(printClass.getRenter(i).getAddress2()) <> "" Then
-                e.Graphics.DrawString("         " & printClass.getRenter(i).getAddress2(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+                e.Graphics.DrawString("         " & printClass.getRenter(i).getAddress2(), printFont, Brushes.Black, indent * 2, line * fontHt)
                 line += 1
             End If
-            e.Graphics.DrawString("         " & printClass.getRenter(i).getCity & ", " & printClass.getRenter(i).getState() & " " & printClass.getRenter(i).getZip(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+            e.Graphics.DrawString("         " & printClass.getRenter(i).getCity & ", " & printClass.getRenter(i).getState() & " " & printClass.getRenter(i).getZip(), printFont, Brushes.Black, indent * 2, line * fontHt)
             line += 1
-            e.Graphics.DrawString("S.S. #   " & printClass.getRenter(i).getSsNumber(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+            e.Graphics.DrawString("S.S. #   " & printClass.getRenter(i).getSsNumber(), printFont, Brushes.Black, indent * 2, line * fontHt)
             line += 1
             If Trim(printClass.getRenter(i).getPhone()) <> "" Then
-                e.Graphics.DrawString("Phone:   " & printClass.getRenter(i).getPhone(), printFont, Brushes.Black, [char] * 2, line * fontHt)
+                e.Graphics.DrawString("Phone:   " & printClass.getRenter(i).getPhone(), printFont, Brushes.Black, indent * 2, line * fontHt)
                 line += 1
             End If
             line += 1
@@ -420,7 +420,7 @@ Public Class frmTenant
                 Next
             End If
             ' cmdAdd numbers the tabs it adds from the one kept.
-            r = 1
+            renterCount = 1
             Dim rtr() As clsRenter = printClass.getRenters()
             If Not IsNothing(rtr) Then
                 For i = 0 To rtr.Length - 1
