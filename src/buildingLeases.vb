@@ -76,17 +76,17 @@ Public Class BuildingLeases
 
     Public Shared Function loadByPK(ByVal key As String) As BuildingLeases
         Dim aryBLeases As New ArrayList
-        Dim clsDB As New BuildingLeases
+        Dim buildingLease As New BuildingLeases
         Dim ds As New DataSet
-        ds = clsDB.loadByPrimaryKey(key)
+        ds = buildingLease.loadByPrimaryKey(key)
         If Not IsNothing(ds) Then
             Try
                 ' An empty result makes Rows(0) throw, which the outer Catch turns into a Nothing
                 ' result.
                 Dim dr As DataRow = ds.Tables(0).Rows(0)
-                clsDB = New BuildingLeases
+                buildingLease = New BuildingLeases
                 Try
-                    Return clsDB.fill(dr)
+                    Return buildingLease.fill(dr)
                 Catch ex As Exception
                     Return Nothing
                 End Try
@@ -101,17 +101,17 @@ Public Class BuildingLeases
         Dim ary(0) As String
         ary(0) = key
         Dim al As New ArrayList
-        Dim clsDB As New BuildingLeases
+        Dim buildingLease As New BuildingLeases
         Dim ds As New DataSet
-        ds = clsDB.load(SQL_LOAD_BY_SECONDARY, ary)
+        ds = buildingLease.load(SQL_LOAD_BY_SECONDARY, ary)
 
         ' A missing dataset gives Nothing, but a query with no matching rows gives an empty array.
         If Not IsNothing(ds) Then
             For Each dr As DataRow In ds.Tables(0).Rows
-                clsDB = New BuildingLeases
-                clsDB.fill(dr)
-                al.Add(clsDB)
-                clsDB = Nothing
+                buildingLease = New BuildingLeases
+                buildingLease.fill(dr)
+                al.Add(buildingLease)
+                buildingLease = Nothing
             Next
             Try
                 Return DirectCast(al.ToArray(GetType(BuildingLeases)), BuildingLeases())
@@ -125,18 +125,18 @@ Public Class BuildingLeases
 
     Public Shared Overloads Function load() As BuildingLeases()
         Dim al As New ArrayList
-        Dim clsDB As BuildingLeases
+        Dim buildingLease As BuildingLeases
         Dim ds As New DataSet
 
-        clsDB = New BuildingLeases()
-        ds = clsDB.loadAll()
+        buildingLease = New BuildingLeases()
+        ds = buildingLease.loadAll()
 
-        clsDB = Nothing
+        buildingLease = Nothing
         For Each dr As DataRow In ds.Tables(0).Rows
-            clsDB = New BuildingLeases
-            clsDB.fill(dr)
-            al.Add(clsDB)
-            clsDB = Nothing
+            buildingLease = New BuildingLeases
+            buildingLease.fill(dr)
+            al.Add(buildingLease)
+            buildingLease = Nothing
         Next
         Try
             Return DirectCast(al.ToArray(GetType(BuildingLeases)), BuildingLeases())

@@ -55,31 +55,31 @@ Public Class frmDocuments
             Threading.Thread.Sleep(1000)
         End If
 
-        Dim t() = LeaseMaster.load()
+        Dim leases() = LeaseMaster.load()
         Dim row(4) As Object 'for filling grid
 
         grdMaster.Rows.Clear()
-        If Not IsNothing(t) Then
-            For x = 0 To t.Length - 1
-                row(0) = t(x).getId
-                row(1) = t(x).getName
-                row(2) = t(x).getDescription
+        If Not IsNothing(leases) Then
+            For x = 0 To leases.Length - 1
+                row(0) = leases(x).getId
+                row(1) = leases(x).getName
+                row(2) = leases(x).getDescription
                 grdMaster.Rows.Add(row)
             Next
         End If        'fill the leases grid
 
-        Dim s() = Documents.load()
+        Dim docs() = Documents.load()
         grdDocuments.Rows.Clear()
-        If Not IsNothing(s) Then
-            For x = 0 To s.Length - 1
-                row(0) = s(x).getId
-                row(1) = s(x).getDocType
-                row(2) = s(x).getName
-                row(3) = s(x).getDescription
+        If Not IsNothing(docs) Then
+            For x = 0 To docs.Length - 1
+                row(0) = docs(x).getId
+                row(1) = docs(x).getDocType
+                row(2) = docs(x).getName
+                row(3) = docs(x).getDescription
                 grdDocuments.Rows.Add(row)
                 ' A non-blank extension marks an imported non-RTF file. Its name is shown in dark
                 ' red, and the page editor opens it in frmImageEdit instead of frmEdit.
-                If s(x).getExtension.Trim <> "" Then
+                If docs(x).getExtension.Trim <> "" Then
                     grdDocuments.Rows(grdDocuments.RowCount - 1).Cells(2).Style.ForeColor = Color.DarkRed
                 End If
             Next
@@ -256,11 +256,11 @@ Public Class frmDocuments
                 ' Blank or rtf input is loaded and saved through a RichTextBox. Other types are
                 ' copied byte for byte under the new name.
                 If LCase(extent) = "rtf" Or extent.Trim = "" Then
-                    Dim i As New System.Windows.Forms.RichTextBox
-                    i.LoadFile(f)
-                    i.SaveFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & ".rtf")
-                    i.Dispose()
-                    i = Nothing
+                    Dim rtb As New System.Windows.Forms.RichTextBox
+                    rtb.LoadFile(f)
+                    rtb.SaveFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & ".rtf")
+                    rtb.Dispose()
+                    rtb = Nothing
                 Else
                     My.Computer.FileSystem.CopyFile(f, datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & "." & extent)
                 End If

@@ -20,7 +20,7 @@ Public Class frmGetSaved
     Private Sub getRows()
         Dim fn As String
         Dim t As clsTenant
-        Dim s(4) As Object
+        Dim row(4) As Object
 
         ' Dir returns bare file names, so the Filename column holds names without datPath and
         ' deletes prepend it.
@@ -32,23 +32,23 @@ Public Class frmGetSaved
         While fn <> ""
             ' A record that fails to read is skipped, so one bad file does not stop the listing.
             ' Each record starts from an empty row, so none shows another's values.
-            ReDim s(4)
+            ReDim row(4)
             Try
                 t = clsTenant.deSerialize(fn)
                 If Not IsNothing(t) Then
                     With t
 
                         Try
-                            s(3) = fn
-                            s(0) = .getRenter(0).getName
-                            s(2) = .getSavedOn
+                            row(3) = fn
+                            row(0) = .getRenter(0).getName
+                            row(2) = .getSavedOn
                             ' The building lookup runs last, so a failure there still leaves this
                             ' record's renter, date and file name set.
-                            s(1) = Buildings.load(.getBuildingId).getName
+                            row(1) = Buildings.load(.getBuildingId).getName
                         Catch
                         End Try
 
-                        grdTenants.Rows.Add(s)
+                        grdTenants.Rows.Add(row)
 
                         t = Nothing
                     End With

@@ -280,9 +280,9 @@ Public Class frmMain
             MsgBox("Cannot load building data.")
             Exit Sub
         End If
-        Dim selectedBuildingId As clsLeaseItem = CType(lstBuildingDocuments.SelectedItem, clsLeaseItem)
+        Dim selectedBuildingLease As clsLeaseItem = CType(lstBuildingDocuments.SelectedItem, clsLeaseItem)
         Dim selectedLease As clsLeaseItem = CType(lstLeases.SelectedItem, clsLeaseItem)
-        If IsNothing(selectedBuildingId) And IsNothing(selectedLease) Then
+        If IsNothing(selectedBuildingLease) And IsNothing(selectedLease) Then
             MsgBox("Either a Building Document or a Lease must be selected")
             Exit Sub
         End If
@@ -291,12 +291,12 @@ Public Class frmMain
         printRiders = Nothing
         ' If both lists have a selection, the building document wins and the lease template is
         ' ignored.
-        If Not IsNothing(selectedBuildingId) Then
+        If Not IsNothing(selectedBuildingLease) Then
             ' printLeaseId holds the building-lease row ID, not the LeaseMaster ID; renterRetrieve
             ' matches it back against lstBuildingDocuments.
-            printLeaseId = Val(selectedBuildingId.ShortName)
+            printLeaseId = Val(selectedBuildingLease.ShortName)
             Dim bl As New BuildingLeases
-            bl = BuildingLeases.loadByPK(selectedBuildingId.ShortName)
+            bl = BuildingLeases.loadByPK(selectedBuildingLease.ShortName)
             Dim leaseId As Integer = bl.getLeaseId
             Dim l As LeaseMaster = LeaseMaster.load(leaseId)
             If IsNothing(l) Then
@@ -426,8 +426,8 @@ Public Class frmMain
                         Dim leaseKeyExists As Boolean = False
                         Dim i As Short
                         For i = CShort(0) To CShort(UBound(subkeyNames))
-                            Dim regKey As String = LCase(subkeyNames(i))
-                            Select Case regKey
+                            Dim subkeyName As String = LCase(subkeyNames(i))
+                            Select Case subkeyName
                                 Case "software\dorlelia\leasemaker"
                                     leaseKeyExists = True
                                     Exit For
@@ -443,8 +443,8 @@ Public Class frmMain
 
                         ' The value is read back to confirm the registry write took effect; if it
                         ' did not, the new location lasts only for this session.
-                        Dim dbvc As String = regOutKey.GetValue("DataLocation")
-                        If Not dbvc.Equals(datPath) Then
+                        Dim savedLocation As String = regOutKey.GetValue("DataLocation")
+                        If Not savedLocation.Equals(datPath) Then
                             MsgBox("Error writing to the registry.  New data location is not permanent.")
                         End If
                         regOutKey.Close()
