@@ -118,7 +118,7 @@ Public Class Documents
         Dim row As DataRow
 
         Try
-            ds = objLoad.loadByPrimaryKey(CStr(key))
+            ds = objLoad.loadByPrimaryKey(key)
             row = ds.Tables(0).Rows(0)
             Return objLoad.fill(row)
         Catch ex As Exception

@@ -293,7 +293,7 @@ Public Class frmDocuments
         Select Case MsgBox("Delete (" & grdDocuments.SelectedRows(0).Cells(2).Value.ToString & ") and it's file? Yes to delete all, No to delete only document record", MsgBoxStyle.YesNoCancel)
             Case MsgBoxResult.Yes
                 Try
-                    My.Computer.FileSystem.DeleteFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.ToString.Trim = "", ".rtf", "." & tempDoc.getExtension))
+                    My.Computer.FileSystem.DeleteFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.Trim = "", ".rtf", "." & tempDoc.getExtension))
                 Catch ex As Exception
                     MsgBox("File not deleted: " & ex.Message)
                 End Try
@@ -368,7 +368,7 @@ Public Class frmDocuments
             Try
                 ' The file path is built the same way as for copy and delete. Neither grid is
                 ' reloaded after converting.
-                convertText.convertFields(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.ToString.Trim = "", ".rtf", "." & tempDoc.getExtension))
+                convertText.convertFields(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & IIf(tempDoc.getExtension.Trim = "", ".rtf", "." & tempDoc.getExtension))
             Catch ex As Exception
                 MsgBox("File not converted: " & ex.Message)
             End Try

@@ -245,7 +245,7 @@ Public Class frmLeases
                     '
                     Dim leaseObj As New Leases(leaseMstr.getId, seq, CType(item.ShortName, Integer))
                     leaseObj.insert()
-                    seq = CType(seq + 1, Short)
+                    seq += 1
                 Next
             End If
         Else
@@ -281,7 +281,7 @@ Public Class frmLeases
         End If
         ' lstSelected is bound to selectedItems, so its SelectedIndex is also the index into
         ' selectedItems.
-        Dim x As Short = CType(lstSelected.SelectedIndex, Short)
+        Dim x As Short = lstSelected.SelectedIndex
         If x = 0 Then
             Exit Sub        ' already top of list
         End If
@@ -310,9 +310,9 @@ Public Class frmLeases
         If lstSelected.SelectedItems.Count = 0 Or lstSelected.SelectedItems.Count > 1 Then
             Exit Sub           ' only allow one to be moved at a time
         End If
-        Dim x As Short = CType(lstSelected.SelectedIndex, Short)
+        Dim x As Short = lstSelected.SelectedIndex
         ' Count - 1 is the last index. Swapping with x + 1 there would run past the end.
-        If x = CType(selectedItems.Count - 1, Short) Then
+        If x = selectedItems.Count - 1 Then
             Exit Sub        ' already bottom of list
         End If
         Dim item1 As clsLeaseItem = CType(selectedItems.Item(x + 1), clsLeaseItem)   'store

@@ -51,9 +51,9 @@ Public Class frmMain
         lstBuildings.Items.Clear()
         bldItems.Clear()
         If Not IsNothing(b) AndAlso b.Length > 0 Then
-            ' The Short counter limits each list to 32767 items; more than that makes CShort
+            ' The Short counter limits each list to 32767 items; more than that makes the loop
             ' throw.
-            For i = CShort(0) To CShort(b.Length - 1)
+            For i = 0 To b.Length - 1
                 ' Str puts a leading space before positive numbers; ShortName is always turned
                 ' back into a number with Val or an Integer conversion, so the space does no harm.
                 bldItems.Add(New clsLeaseItem(b(i).getName, Str(b(i).getID)))
@@ -69,7 +69,7 @@ Public Class frmMain
         lstLeases.Items.Clear()
         templateItems.Clear()
         If Not IsNothing(docs) AndAlso docs.Length > 0 Then
-            For i = CShort(0) To CShort(docs.Length - 1)
+            For i = 0 To docs.Length - 1
                 templateItems.Add(New clsLeaseItem(docs(i).getName, docs(i).getId))
             Next
             CType(BindingContext(templateItems), CurrencyManager).Refresh()
@@ -82,7 +82,7 @@ Public Class frmMain
         lstRiders.Items.Clear()
         riderItems.Clear()
         If Not IsNothing(docs) AndAlso docs.Length > 0 Then
-            For i = CShort(0) To CShort(docs.Length - 1)
+            For i = 0 To docs.Length - 1
                 riderItems.Add(New clsLeaseItem(docs(i).getName, docs(i).getId))
             Next
             CType(BindingContext(riderItems), CurrencyManager).Refresh()
@@ -230,7 +230,7 @@ Public Class frmMain
             lstBuildingDocuments.Items.Clear()
             Dim bl As BuildingLeases() = BuildingLeases.loadBySecondary(selectedId)
             If Not IsNothing(bl) Then
-                For i As Short = CShort(0) To CShort(bl.Length - 1)
+                For i As Short = 0 To bl.Length - 1
                     Dim ld As LeaseMaster = LeaseMaster.load(bl(i).getLeaseId)
                     ' A building lease that points to a missing LeaseMaster still gets a row, so
                     ' the list stays in step with the building-lease records.
@@ -307,7 +307,7 @@ Public Class frmMain
             ' copies(0) holds the main document's copy count and copies(n + 1) the count for
             ' printRiders(n), so copies is always one longer than printRiders.
             ReDim copies(1)
-            copies(CInt(0)) = l.getCopies
+            copies(0) = l.getCopies
             printDocument = Documents.load(l.getTemplateId)
             Dim leased As Leases() = Leases.load(l.getId)
             Dim i As Integer
@@ -345,7 +345,7 @@ Public Class frmMain
             printDocId = Val(selectedLease.ShortName)
             printDocument = Documents.load(selectedLease.ShortName)
             ReDim copies(1)
-            copies(CInt(0)) = 1
+            copies(0) = 1
             If lstRiders.CheckedItems.Count > 0 Then
                 ReDim printRiders(lstRiders.CheckedItems.Count - 1)
                 ReDim riders(lstRiders.CheckedItems.Count - 1)
@@ -425,7 +425,7 @@ Public Class frmMain
                         Dim subkeyNames() As String = Microsoft.Win32.Registry.CurrentUser.GetSubKeyNames
                         Dim leaseKeyExists As Boolean = False
                         Dim i As Short
-                        For i = CShort(0) To CShort(UBound(subkeyNames))
+                        For i = 0 To UBound(subkeyNames)
                             Dim subkeyName As String = LCase(subkeyNames(i))
                             Select Case subkeyName
                                 Case "software\dorlelia\leasemaker"
