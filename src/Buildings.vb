@@ -141,7 +141,7 @@ Public Class Buildings
     Public Shared Function load(ByVal id As Integer) As Buildings
         Dim f As Buildings = New Buildings
         Dim dr As DataRow
-        Dim ds As DataSet = New DataSet
+        Dim ds As DataSet
 
         ' retrieve data
         ds = f.loadByPrimaryKey(CStr(id))
@@ -158,7 +158,6 @@ Public Class Buildings
         Dim l As ArrayList = New ArrayList
 
 
-        ds = New DataSet
 
         Dim f As Buildings = New Buildings
         ds = f.loadAll

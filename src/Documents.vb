@@ -114,7 +114,7 @@ Public Class Documents
 
     Public Overloads Shared Function load(ByVal key As String) As Documents
         Dim objLoad As New Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
 
         Try
@@ -129,7 +129,7 @@ Public Class Documents
 
     Public Overloads Shared Function load() As Documents()
         Dim objLoad As Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
         Dim alObjects As New ArrayList
 
@@ -157,7 +157,7 @@ Public Class Documents
     End Function
     Public Shared Function loadTemplates() As Documents()
         Dim objLoad As Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
         Dim alObjects As New ArrayList
         Dim args As String() = Nothing
@@ -184,7 +184,7 @@ Public Class Documents
     End Function
     Public Shared Function loadNonTemplates() As Documents()
         Dim objLoad As Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
         Dim alObjects As New ArrayList
         Dim args As String() = Nothing
@@ -211,7 +211,7 @@ Public Class Documents
     End Function
     Public Shared Function loadRiders() As Documents()
         Dim objLoad As Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
         Dim alObjects As New ArrayList
         Dim args As String() = Nothing
@@ -238,7 +238,7 @@ Public Class Documents
     End Function
     Public Shared Function loadClauses() As Documents()
         Dim objLoad As Documents
-        Dim ds As New DataSet
+        Dim ds As DataSet
         Dim row As DataRow
         Dim alObjects As New ArrayList
         Dim args As String() = Nothing
@@ -316,7 +316,6 @@ Public Class Documents
         pn = 0
         fileName = name
         Dim sp As strPageSetup
-        sp = New strPageSetup
         sp = getPageSettings(fileName)
         printRaw = raw  ' Used so mark text isn't displayed in report
         If ext.Trim() = "" Then

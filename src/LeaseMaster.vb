@@ -55,7 +55,7 @@ Public Class LeaseMaster : Inherits clsDB
     Public Overloads Shared Function load(ByVal key As String) As LeaseMaster
         Dim masterRef As New LeaseMaster()
         Dim dr As DataRow
-        Dim ds As New DataSet
+        Dim ds As DataSet
         ds = masterRef.loadByPrimaryKey(key)
         dr = Nothing
         Try
@@ -68,7 +68,7 @@ Public Class LeaseMaster : Inherits clsDB
     Public Shared Function loadByName(ByVal key As String) As LeaseMaster
         Dim masterRef As New LeaseMaster()
         Dim dr As DataRow
-        Dim ds As New DataSet
+        Dim ds As DataSet
         dr = Nothing
         ds = masterRef.load(SQL_LOAD_BY_NAME, New String() {key})
         Try
@@ -83,7 +83,6 @@ Public Class LeaseMaster : Inherits clsDB
         Dim dr As DataRow
         Dim ds As DataSet
         Dim masterArray As New ArrayList
-        ds = New DataSet
         masterRef = New LeaseMaster()
 
         ds = masterRef.loadAll()

@@ -50,7 +50,6 @@ Public Class Leases : Inherits clsDB
         Dim lRow As DataRow
         Dim lRowSet As DataSet
         Dim lRowArray As New ArrayList
-        lRowSet = New DataSet
 
         lRowRef = New Leases()
 
@@ -76,7 +75,6 @@ Public Class Leases : Inherits clsDB
         Dim lRow As DataRow
         Dim lRowSet As DataSet
         Dim lRowArray As New ArrayList
-        lRowSet = New DataSet
         lRowRef = New Leases()
         lRowSet = lRowRef.load(SQL_LOAD, New String() {key})
         lRowRef = Nothing

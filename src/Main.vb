@@ -193,7 +193,6 @@ Module Main
       s = New FileStream(datPath & "\" & filename & ".fmt", FileMode.Open)
       Dim formatter As New BinaryFormatter()
       formatter.SurrogateSelector = PrinterSettingsSurrogate.Selector
-      st = New strPageSetup
       st = formatter.Deserialize(s)
     Catch ex As Exception
       st = New strPageSetup
@@ -249,12 +248,10 @@ Module Main
   End Function
   Public Function getFonts(ByVal rtf As System.Windows.Forms.RichTextBox) As fontsUsed()
     Dim j As Integer
-    Dim s2, s As String
     Dim start As Long
     Dim finish As Long
     Dim fonts() As fontsUsed = Nothing
     Dim fontTable As String = Nothing
-    s2 = ""
     start = InStr(rtf.Rtf, "\fonttbl")
     If start = 0 Then
       getFonts = Nothing

@@ -75,9 +75,8 @@ Public Class BuildingLeases
     End Function
 
     Public Shared Function loadByPK(ByVal key As String) As BuildingLeases
-        Dim aryBLeases As New ArrayList
         Dim buildingLease As New BuildingLeases
-        Dim ds As New DataSet
+        Dim ds As DataSet
         ds = buildingLease.loadByPrimaryKey(key)
         If Not IsNothing(ds) Then
             Try
@@ -102,7 +101,7 @@ Public Class BuildingLeases
         ary(0) = key
         Dim al As New ArrayList
         Dim buildingLease As New BuildingLeases
-        Dim ds As New DataSet
+        Dim ds As DataSet
         ds = buildingLease.load(SQL_LOAD_BY_SECONDARY, ary)
 
         ' A missing dataset gives Nothing, but a query with no matching rows gives an empty array.
@@ -126,7 +125,7 @@ Public Class BuildingLeases
     Public Shared Overloads Function load() As BuildingLeases()
         Dim al As New ArrayList
         Dim buildingLease As BuildingLeases
-        Dim ds As New DataSet
+        Dim ds As DataSet
 
         buildingLease = New BuildingLeases()
         ds = buildingLease.loadAll()

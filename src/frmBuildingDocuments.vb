@@ -169,12 +169,10 @@ escape:
             ' List order is the order the selections are saved in, which is how Move Up and Move
             ' Down take effect.
             If lstSelected.Items.Count > 0 Then
-                Dim s As Short = 0
                 For i = 0 To Me.lstSelected.Items.Count - 1
                     Dim item As clsLeaseItem = CType(Me.lstSelected.Items.Item(i), clsLeaseItem)
                     Dim d As New BuildingLeases(Me.curBuildingId, item.ShortName)
                     d.save()
-                    s += 1
                 Next
             End If
 

@@ -362,8 +362,7 @@ Public Class frmDocuments
             MsgBox("Could not load document")
             Return
         End If
-        Dim ans As MsgBoxResult = MsgBoxResult.No
-        ans = MsgBox("Convert (" & grdDocuments.SelectedRows(0).Cells(2).Value.ToString & ")", MsgBoxStyle.YesNo)
+        Dim ans As MsgBoxResult = MsgBox("Convert (" & grdDocuments.SelectedRows(0).Cells(2).Value.ToString & ")", MsgBoxStyle.YesNo)
         If ans = MsgBoxResult.Yes Then
             Try
                 ' The file path is built the same way as for copy and delete. Neither grid is

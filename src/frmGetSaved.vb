@@ -99,7 +99,6 @@ Public Class frmGetSaved
         Dim cc As Control.ControlCollection
 
         f.mnuMain.Visible = False
-        f.mnuMain.Visible = False
 
         cc = f.Controls
         For Each c In cc

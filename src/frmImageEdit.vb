@@ -80,10 +80,8 @@ Public Class frmImageEdit
 
         ' load existing fields
         Try
-            Dim newFields(0) As [String]
             Dim currentRow() As String
-            newFields(0) = ","
-            Dim delimiter As [String] = ","
+            Dim delimiter As String = ","
             Dim parser As FileIO.TextFieldParser = My.Computer.FileSystem.OpenTextFieldParser(Main.datPath & "\" & curFilename & ".fld", delimiter)
             Dim i As Integer
             While Not parser.EndOfData

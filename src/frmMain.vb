@@ -295,8 +295,7 @@ Public Class frmMain
             ' printLeaseId holds the building-lease row ID, not the LeaseMaster ID; renterRetrieve
             ' matches it back against lstBuildingDocuments.
             printLeaseId = Val(selectedBuildingLease.ShortName)
-            Dim bl As New BuildingLeases
-            bl = BuildingLeases.loadByPK(selectedBuildingLease.ShortName)
+            Dim bl As BuildingLeases = BuildingLeases.loadByPK(selectedBuildingLease.ShortName)
             Dim leaseId As Integer = bl.getLeaseId
             Dim l As LeaseMaster = LeaseMaster.load(leaseId)
             If IsNothing(l) Then
