@@ -69,7 +69,7 @@ Public Class Documents
                    ByVal name As String,
                    ByVal description As String,
                    ByVal extension As String,
-                   Optional ByVal length As Single = 11.0)
+                   Optional ByVal length As Single = PAGE_SIZE_LENGTH)
         MyBase.New(TABLE, "ID", SQL_LOAD, SQL_LOAD_ALL, SQL_INSERT, SQL_UPDATE)
         Dim i As Short
         Dim validDocType As Boolean = False
@@ -565,16 +565,16 @@ Public Class Documents
                 End Try
             Else
                 Select Case f
-                    Case "pageBreak"
+                    Case PRINT_FIELD_PAGE_BREAK
                         ' Chr(12) is a form feed, used to force a new page.
                         strDat = Chr(12)
-                    Case "pageNumber"
+                    Case PRINT_FIELD_PAGE_NUMBER
                         pn = pn + 1
                         strDat = Format(pn, "#####")
-                    Case "dateShort"
+                    Case PRINT_FIELD_DATE_SHORT
                         ' "Short Date" follows the system's regional short date format.
                         strDat = Format(Now, "Short Date")
-                    Case "dateLong"
+                    Case PRINT_FIELD_DATE_LONG
                         ' Month name, day without a leading zero, four-digit year.
                         strDat = Format(Now, "MMMM d, yyyy")
                     Case Else
@@ -676,14 +676,14 @@ Public Class Documents
                 End Try
             Else
                 Select Case f
-                    Case "pageBreak"
+                    Case PRINT_FIELD_PAGE_BREAK
                         strDat = Chr(12)
-                    Case "pageNumber"
+                    Case PRINT_FIELD_PAGE_NUMBER
                         pn = pn + 1
                         strDat = Format(pn, "#####")
-                    Case "dateShort"
+                    Case PRINT_FIELD_DATE_SHORT
                         strDat = Format(Now, "Short Date")
-                    Case "dateLong"
+                    Case PRINT_FIELD_DATE_LONG
                         strDat = Format(Now, "MMMM d, yyyy")
                     Case Else
                         Dim j As Integer

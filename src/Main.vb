@@ -190,7 +190,7 @@ Module Main
     End If
 
     Try
-      s = New FileStream(datPath & "\" & filename & ".fmt", FileMode.Open)
+      s = New FileStream(datPath & "\" & filename & Documents.DOCUMENT_FORMAT_EXTENSION, FileMode.Open)
       Dim formatter As New BinaryFormatter()
       formatter.SurrogateSelector = PrinterSettingsSurrogate.Selector
       st = formatter.Deserialize(s)
@@ -219,7 +219,7 @@ Module Main
       filename = Mid(filename, 1, l - 1)
     End If
     Dim s2 As FileStream = Nothing
-    s2 = File.OpenWrite(datPath & "\" & filename & ".fmt")
+    s2 = File.OpenWrite(datPath & "\" & filename & Documents.DOCUMENT_FORMAT_EXTENSION)
     Dim formatter2 As New BinaryFormatter()
     formatter2.SurrogateSelector = PrinterSettingsSurrogate.Selector
     formatter2.Serialize(s2, s)

@@ -22,7 +22,7 @@ Module convertText
                 ' InStr is 1-based and Substring is 0-based, so pos2 points just after the caret.
                 ' For "^rent>" at the start, pos2=1 and pos3=6, which gives "rent".
                 fldtext = text.Substring(pos2, pos3 - pos2 - 1)
-                If fldtext.Equals("pageBreak") Or fldtext.Equals("pageNumber") Then
+                If fldtext.Equals(PRINT_FIELD_PAGE_BREAK) Or fldtext.Equals(PRINT_FIELD_PAGE_NUMBER) Then
                     text = text.Replace("^" & fldtext & ">", "")
                 Else
                     ' Every copy of this marker is replaced at once, so the next search can

@@ -207,8 +207,8 @@ Public Class frmDocuments
                                              datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & IIf(extent.Trim = "", ".rtf", "." & extent))
             Try
                 ' The .fmt companion file is optional, so a failed copy is ignored.
-                My.Computer.FileSystem.CopyFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & ".fmt", _
-                                     datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & ".fmt")
+                My.Computer.FileSystem.CopyFile(datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & tempDoc.getName & Documents.DOCUMENT_FORMAT_EXTENSION, _
+                                     datPath & IIf(datPath.EndsWith("\"), "", "\").ToString & newDocName & Documents.DOCUMENT_FORMAT_EXTENSION)
             Catch ex As Exception
                 'if no fmt file exists
             End Try

@@ -204,16 +204,16 @@ Public Class frmImageEdit
         If IsNothing(hoveredField) Then Exit Sub
         With (hoveredField)
             Select Case AscW(e.KeyChar)
-                Case 40
+                Case Keys.Down
                     .Top += 1
                     dirty = True
-                Case 37
+                Case Keys.Left
                     .Left -= 1
                     dirty = True
-                Case 39
+                Case Keys.Right
                     .Left += 1
                     dirty = True
-                Case 38
+                Case Keys.Up
                     .Top -= 1
                     dirty = True
             End Select
