@@ -21,7 +21,6 @@ Module Main
     Dim prt As PrinterSettings
     Dim pag As PageSettings
   End Structure
-  '77&. ll6 - Added Registry Key.
   Public docTypes() As String = {"T", "C", "R"}
   Public docNames() As String = {"Template (Leases)", "Clause", "Rider"}
   Public datPath, htmPath As String
@@ -33,7 +32,7 @@ Module Main
   Public formHeight As Single = 11
 
 
-  '885 - Dynamic Insert Fields
+  ' Dynamic Insert Fields
   Public Const LICENSE_NAME As String = "Jane Doe"
   Public Const LICENSE_KEY As String = "YOUR-LICENSE-KEY"
   Public insertionFields As New ArrayList
@@ -75,7 +74,7 @@ Module Main
 
       WPDLLInt.SetDLLName(appath & "WPTextDLL01.DLL")
 
-      '887 - Read Insertion Fields File into Array List
+      ' Read Insertion Fields File into Array List
       Try
         assem = Assembly.LoadFrom(appath & "LeaseMaker.exe")
         assemName = assem.GetName()
@@ -112,7 +111,7 @@ Module Main
 
       End Try
 
-      '986 - Add Number of Copies
+      ' Add Number of Copies
       Try
         Dim CMD As New OleDbCommand
         CMD.Connection = CN
@@ -124,7 +123,6 @@ Module Main
       Catch ex As Exception
 
       End Try
-      '986
       Try
         Dim CMD As New OleDbCommand
         CMD.Connection = CN
