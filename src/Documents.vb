@@ -450,7 +450,7 @@ Public Class Documents
         ' for each page drawn. They do not touch the counters used for rich-text documents.
         Dim ol As Integer = 0
         Dim bnds As RectangleF
-        Dim prt As String
+        Dim fieldText As String
         ' The image file is datPath\name.extension. It is stretched to the full page bounds
         ' with no regard to its aspect ratio.
         im = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(datPath + "\" + name + "." + extension)))
@@ -480,14 +480,14 @@ Public Class Documents
 
             While Not parser.EndOfData
                 lst = parser.ReadFields()
-                prt = lst.GetValue(0).ToString()
+                fieldText = lst.GetValue(0).ToString()
                 ' A leading "^" marks a wrapped name: the first and last characters are both
                 ' dropped, so "^dateLong^" becomes "dateLong". Text without the caret is used
                 ' as it stands.
-                If Mid(prt, 1, 1) = "^" Then
-                    strdat = Mid(prt, 2, prt.Length() - 2)
+                If Mid(fieldText, 1, 1) = "^" Then
+                    strdat = Mid(fieldText, 2, fieldText.Length() - 2)
                 Else
-                    strdat = prt
+                    strdat = fieldText
                 End If
                 If Not printRaw Then
                     ' A renter block's RTF paragraphs are drawn as lines.

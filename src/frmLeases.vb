@@ -196,11 +196,11 @@ Public Class frmLeases
         Dispose()
     End Sub
     Private Function save() As Boolean
-        Dim lease As Integer = 0
+        Dim templateId As Integer = 0
         ' With no template chosen, the lease is saved with template id 0.
         If lstLease.SelectedIndex > -1 Then
             Dim v As clsLeaseItem = CType(lstLease.SelectedItem, clsLeaseItem)
-            lease = CInt(Val(v.ShortName))
+            templateId = CInt(Val(v.ShortName))
         End If
         ' On an edit, the existing rider rows for this lease are deleted once the master record is
         ' saved. The loop below inserts the whole selected list again, so the list must hold every
@@ -208,9 +208,9 @@ Public Class frmLeases
         If Me.curLeaseId > 0 Then
             leaseMstr.setName(txtName.Text)
             leaseMstr.setDescription(txtDescription.Text)
-            leaseMstr.setTemplateId(lease)
+            leaseMstr.setTemplateId(templateId)
         Else
-            leaseMstr = New LeaseMaster(txtName.Text, txtDescription.Text, lease, 1)
+            leaseMstr = New LeaseMaster(txtName.Text, txtDescription.Text, templateId, 1)
             ' LeaseMaster has refused the name and said why: nothing is saved.
             If IsNothing(leaseMstr.getName) Then
                 Exit Function
